@@ -1,4 +1,4 @@
-Imports RegistrazioneDI.basRegistrazioneDI
+Imports RegistrazioneDI2017.basModulo
 Imports ADODB
 Imports DichiarazioniIntento2017.basModulo
 
