@@ -1,0 +1,4 @@
+' Piccola finestra di attesa mostrata durante la creazione del file PDF.
+Public Class frmProgresso
+
+End Class
