@@ -2,7 +2,7 @@ Imports RegistrazioneDI2017.basModulo
 Imports System.IO
 Imports ADODB
 Imports System.Security.Cryptography
-Imports basGestioneRecord
+Imports DichiarazioniIntento2017.basGestioneRecord
 Imports Janus.Windows
 Imports Janus.Windows.GridEX
 
