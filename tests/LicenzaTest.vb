@@ -130,4 +130,26 @@ Public Class LicenzaTest
             Assert.False(Registrazione.PresenzaLicenza)
         End Using
     End Sub
+
+    ' 001's VersioneDemo shows frmLicenza's message in the demo version; its button runs the
+    ' activation again, and with the demo still valid the program goes on.
+    <Fact>
+    Public Sub MessaggioDemoRiapreLaProcedura()
+        CreaDemo(FileDati)
+        Using R As New Risponditore()
+            Dim Riaperta As Boolean = False
+            R.Quando(Function(f As Form)
+                         If Not TypeOf f Is frmAttivazioneLicenza Then Return False
+                         Riaperta = True
+                         DirectCast(f, frmAttivazioneLicenza).cmdNext.PerformClick()
+                         Return True
+                     End Function)
+            Assert.True(DichiarazioniIntento2017.basModulo.VersioneDemo())
+            Dim Messaggio = Application.OpenForms.OfType(Of DichiarazioniIntento2017.frmLicenza).Single()
+            Assert.Equal("Versione demo, funzionalità non abilitata.", Messaggio.txtMessaggio.Text)
+            Messaggio.cmdCodice.PerformClick()
+            Assert.True(Riaperta)
+            Assert.True(Messaggio.IsDisposed)
+        End Using
+    End Sub
 End Class
