@@ -124,7 +124,12 @@ Public Class LicenzaTest
             Finestra.cmdNext.PerformClick()
             Assert.Equal("Licenza NON valida.", R.Messaggi.Last())
             Assert.True(Finestra.grp3.Visible)
-            Assert.Equal("", New SKeyLicenzaDI2017.Licenza().RecuperaLicenza())
+            Dim Nessuna As New SKeyLicenzaDI2017.Licenza
+            Assert.Equal("", Nessuna.RecuperaLicenza())
+            ' With no licence the demo's limits stay in force.
+            Nessuna.ControlloLicenza()
+            Assert.True(Nessuna.RestuisciM15GG())
+            Assert.False(Nessuna.RestuisciMultiAzienda())
             Finestra.cmdExit.PerformClick()
             Assert.True(Risponditore.Attendi(Function() Registrazione.FinitoAttivazione))
             Assert.False(Registrazione.PresenzaLicenza)

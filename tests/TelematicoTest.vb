@@ -88,10 +88,9 @@ Public Class TelematicoTest
             Assert.True(Application.OpenForms.OfType(Of frmLicenza).Single().Visible)
             Assert.Empty(Directory.GetFiles(Scrivania))
 
-            ' Behind that gate, on a machine where no demo is stored.
-            CancellaLicenza()
+            ' The code behind that gate, run directly.
             R.Quando(Function(f) Conferma(f))
-            Invio.cmdTelematico.PerformClick()
+            GetType(frmInvioTelematico).GetMethod("ScriviFileTelematico", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Invio, Nothing)
             Dim Nome = "DI2017_" & Format(Today, "yyyyMMdd") & "_0_0"
             Assert.Equal({"Creazione file terminata. Nome file creato: " & Nome & "."}, R.Messaggi)
             Dim Righe = File.ReadAllLines(Path.Combine(Scrivania, Nome))

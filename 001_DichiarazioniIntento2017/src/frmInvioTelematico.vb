@@ -268,6 +268,15 @@ Gest_Errore:
         CompilaComboCF()
     End Sub
     Private Sub cmdTelematico_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTelematico.Click
+        ' VersioneDemo and Controlladati run before the folder dialog, so a demo copy or an empty
+        ' selection never asks for a folder.
+        If VersioneDemo() Then
+            Exit Sub
+        End If
+        ScriviFileTelematico()
+    End Sub
+    ' Scrive il file telematico delle dichiarazioni spuntate.
+    Private Sub ScriviFileTelematico()
         On Error GoTo Gest_Errore
         Dim DIAtt As Janus.Windows.GridEX.GridEXRow
         Dim RecordB(73) As String
@@ -276,11 +285,6 @@ Gest_Errore:
         Dim rs1 As New ADODB.Recordset
         Dim SelectedPath As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.DesktopDirectory)
         Dim NomeFileTelematico As String = ""
-        ' VersioneDemo and Controlladati run before the folder dialog, so a demo copy or an empty
-        ' selection never asks for a folder.
-        If VersioneDemo() Then
-            Exit Sub
-        End If
         If Controlladati() = False Then Exit Sub
         'Modificato 2.2.9.1
         FolderBrowserDialogFileTelematico.SelectedPath = SelectedPath

@@ -40,8 +40,9 @@ Public Class Licenza
     Public Sub ControlloLicenza()
         Dim mRecord As String
         Dim mDataLicenza As Date
+        ' A number that is no licence counts as a demo whose 15 days are over.
         mTipo = ""
-        mData = Nothing
+        mData = Date.Today.AddDays(-16)
         Try
             mRecord = CStr(CDec(CLng("&H" & Trim(NLicenza))) - 12021971 - CDec(ParteMacchina()))
         Catch ex As Exception
@@ -57,8 +58,9 @@ Public Class Licenza
         End Select
     End Sub
 
+    'versione dimostrativa: tutto fuorché una licenza completa di questa macchina
     Public Function RestuisciM15GG() As Boolean
-        Return mTipo = AnchorDemo
+        Return Not mLicenza
     End Function
 
     Public Function RestuisciMultiAzienda() As Boolean
