@@ -6,7 +6,7 @@ Public Class ImportaCSVTest
 
     ' A company with declaration 4 already stored, so the first free number is 5.
     Public Sub New()
-        Avvia(False)
+        Avvia()
         Aggiungi("AB_AZIENDE", "CodiceAz", "1", "CF", "00743110157", "DENOMINAZIONE", "ALFA SRL", "INTCF", "")
         Aggiungi("AB_MODELLO", "CodiceAz", "1", "NUMERO", "4", "ANNO", 2017)
     End Sub

@@ -7,9 +7,9 @@ Imports DichiarazioniIntento2017
 Public Module Programma
 
     ''' <summary>Prepares the program as after its start; returns the database file.</summary>
-    Public Function Avvia(Optional conDemo As Boolean = True) As String
+    Public Function Avvia() As String
         Dim FileDati = NuovaBancaDati()
-        If conDemo Then CreaDemo(FileDati)
+        CreaDemo(FileDati)
         SaveSetting("DI2017", "Costanti", "Connessione", FileDati)
         Dim Cultura As New CultureInfo("it-IT")
         Cultura.DateTimeFormat.DateSeparator = "/"
