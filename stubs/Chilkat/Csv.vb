@@ -1,5 +1,6 @@
-' Stand-in for Chilkat.Csv: loads a ';'-separated file (the program's sample format) through the
-' CsvHelper package and answers its cells by row and column.
+' Stand-in for Chilkat.Csv: loads a ';'-separated file (the program's sample format; Windows ANSI text
+' unless a byte-order mark says otherwise) through the CsvHelper package and answers its cells by row
+' and column.
 Imports System.Globalization
 Imports CsvHelper
 Imports CsvHelper.Configuration
@@ -16,7 +17,7 @@ Public Class Csv
         Try
             Dim Lette As New List(Of String())
             Dim Impostazioni As New CsvConfiguration(CultureInfo.InvariantCulture) With {.Delimiter = ";", .HasHeaderRecord = False, .BadDataFound = Nothing}
-            Using Lettore As New StreamReader(path, Text.Encoding.Default), Parser As New CsvParser(Lettore, Impostazioni)
+            Using Lettore As New StreamReader(path, Text.Encoding.GetEncoding(1252), True), Parser As New CsvParser(Lettore, Impostazioni)
                 Do While Parser.Read()
                     Lette.Add(Parser.Record)
                 Loop
