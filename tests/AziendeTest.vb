@@ -8,16 +8,6 @@ Public Class AziendeTest
         Return DichiarazioniIntento2017.My.MyProject.Forms.frmInputAzienda
     End Function
 
-    Private Shared Sub NuovaDichiarazione(CodiceAz As String)
-        Dim Rs As New ADODB.Recordset
-        Rs.Open("SELECT * FROM AB_MODELLO", Base, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
-        Rs.AddNew()
-        Rs.Fields("CodiceAz").Value = CodiceAz
-        Rs.Fields("NUMERO").Value = "1"
-        Rs.Update()
-        Rs.Close()
-    End Sub
-
     ' Listed with the name joined from DENOMINAZIONE / COGNOME NOME; delete removes the company and
     ' its declarations only; a second new company in the demo version shows the single-company
     ' message and creates nothing.
@@ -28,8 +18,8 @@ Public Class AziendeTest
             CodAnaAzienda = "" : SalvaAB_AZIENDE("RSSMRA80A01H501U", "", True, "ROSSI", "MARIO", "", "", "", "", "M", "", "", "", "", "", "", "", "", "", "", "", "", False, "")
             Dim Rossi = CodAnaAzienda
             CodAnaAzienda = "" : SalvaAB_AZIENDE("01234567897", "01234567897", False, "", "", "ALFA SRL", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", False, "")
-            NuovaDichiarazione(Rossi)
-            NuovaDichiarazione(CodAnaAzienda)
+            Aggiungi("AB_MODELLO", "CodiceAz", Rossi, "NUMERO", "1")
+            Aggiungi("AB_MODELLO", "CodiceAz", CodAnaAzienda, "NUMERO", "1")
             Using R As New Risponditore(DialogResult.Yes)
                 Dim Elenco = ListaAziende()
                 Elenco.Show()

@@ -11,17 +11,6 @@ Public Class ImportaCSVTest
         Aggiungi("AB_MODELLO", "CodiceAz", "1", "NUMERO", "4", "ANNO", 2017)
     End Sub
 
-    Private Shared Sub Aggiungi(Tabella As String, ParamArray Campi() As Object)
-        Dim Rs As New ADODB.Recordset
-        Rs.Open("SELECT * FROM " & Tabella & " WHERE 1=0", Base, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
-        Rs.AddNew()
-        For I = 0 To Campi.Length - 1 Step 2
-            Rs.Fields(Campi(I)).Value = Campi(I + 1)
-        Next
-        Rs.Update()
-        Rs.Close()
-    End Sub
-
     ' A recipient as the program stores them: every field a text.
     Private Shared Sub Destinatario(CF As String, PIVA As String, Cognome As String, Denominazione As String)
         Aggiungi("ANA_DESTINATARI", "DESTCF", CF, "DESTPIVA", PIVA, "DESTCOGNOME", Cognome, "DESTNOME", "", "DESTDENOMINAZIONE", Denominazione, "DESTSESSO", "")

@@ -33,6 +33,18 @@ Public Module Programma
         DeleteSetting("DI2017", "Costanti", "Connessione")
     End Sub
 
+    ''' <summary>Stores a row of the table with these field/value pairs.</summary>
+    Public Sub Aggiungi(Tabella As String, ParamArray Campi() As Object)
+        Dim Rs As New ADODB.Recordset
+        Rs.Open("SELECT * FROM " & Tabella & " WHERE 1=0", Base, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+        Rs.AddNew()
+        For I = 0 To Campi.Length - 1 Step 2
+            Rs.Fields(Campi(I)).Value = Campi(I + 1)
+        Next
+        Rs.Update()
+        Rs.Close()
+    End Sub
+
     ''' <summary>Runs a query on the program's database and returns the first column of each row.</summary>
     Public Function Leggi(sql As String) As List(Of Object)
         Dim Valori As New List(Of Object)

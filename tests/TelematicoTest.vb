@@ -38,19 +38,9 @@ Public Class TelematicoTest
 
     ' A declaration of the company CodAnaAzienda, its text fields "" as the editor leaves them.
     Private Shared Sub Dichiarazione(ParamArray Campi() As Object)
-        Dim Rs As New ADODB.Recordset
-        Rs.Open("SELECT * FROM AB_MODELLO WHERE 1=0", Base, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
-        Rs.AddNew()
-        For Each Campo In Split("PROTOCOLLO1 PROTOCOLLO2 PERIODODA PERIODOA DESCRIZIONEMERCE DESTCF DESTPIVA DESTCOGNOME DESTNOME DESTDENOMINAZIONE DESTSESSO DATAIMPEGNO")
-            Rs.Fields(Campo).Value = ""
-        Next
-        Campi = New Object() {"CodiceAz", CodAnaAzienda, "ANNO", 2017, "ANNODICHIARAZIONE", "2017", "TIPOPLAFON", "1", "IMPOPERAZIONE", 0,
-                              "IMPFINOACONCORRENZA", 0, "DATACREAZIONEMOD", Today}.Concat(Campi).ToArray()
-        For I = 0 To Campi.Length - 1 Step 2
-            Rs.Fields(Campi(I)).Value = Campi(I + 1)
-        Next
-        Rs.Update()
-        Rs.Close()
+        Dim Vuoti = Split("PROTOCOLLO1 PROTOCOLLO2 PERIODODA PERIODOA DESCRIZIONEMERCE DESTCF DESTPIVA DESTCOGNOME DESTNOME DESTDENOMINAZIONE DESTSESSO DATAIMPEGNO").SelectMany(Function(c) New Object() {c, ""})
+        Aggiungi("AB_MODELLO", Vuoti.Concat({"CodiceAz", CodAnaAzienda, "ANNO", 2017, "ANNODICHIARAZIONE", "2017", "TIPOPLAFON", "1", "IMPOPERAZIONE", 0,
+                               "IMPFINOACONCORRENZA", 0, "DATACREAZIONEMOD", Today}).Concat(Campi).ToArray())
     End Sub
 
     ' The company list's button opens the telematic form.
