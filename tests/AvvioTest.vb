@@ -40,12 +40,8 @@ Public Class AvvioTest
             Using R As New Risponditore
                 Dim Chiesto As Boolean = False
                 R.Quando(Function(f As Form)
-                             Dim Nome = f.Controls.Cast(Of Control).SelectMany(Function(c) Tutti(c)).OfType(Of ComboBox).FirstOrDefault(Function(c) c.Text = "Dati2017.mdb")
-                             If Nome Is Nothing Then Return False
-                             Chiesto = True
-                             Nome.Text = FileDati
-                             f.AcceptButton.PerformClick()
-                             Return True
+                             Chiesto = Risponditore.Scegli(f, FileDati)
+                             Return Chiesto
                          End Function)
                 Dim Avvio As New frmStart
                 Avvio.Show()
@@ -57,8 +53,4 @@ Public Class AvvioTest
             Chiudi()
         End Try
     End Sub
-
-    Private Shared Function Tutti(c As Control) As IEnumerable(Of Control)
-        Return {c}.Concat(c.Controls.Cast(Of Control).SelectMany(Function(x) Tutti(x)))
-    End Function
 End Class

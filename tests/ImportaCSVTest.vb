@@ -16,21 +16,8 @@ Public Class ImportaCSVTest
         Aggiungi("ANA_DESTINATARI", "DESTCF", CF, "DESTPIVA", PIVA, "DESTCOGNOME", Cognome, "DESTNOME", "", "DESTDENOMINAZIONE", Denominazione, "DESTSESSO", "")
     End Sub
 
-    ' Answers a Mono file dialog with this file.
-    Private Shared Function Scegli(f As Form, File As String) As Boolean
-        Dim Nome = Tutti(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-        If f.AcceptButton Is Nothing OrElse Nome Is Nothing OrElse f.GetType().Assembly IsNot GetType(Form).Assembly Then Return False
-        Nome.Text = File
-        f.AcceptButton.PerformClick()
-        Return True
-    End Function
-
     Private Shared Function Elenca(Sql As String) As String
         Return String.Join(" ", Leggi(Sql))
-    End Function
-
-    Private Shared Function Tutti(c As Control) As IEnumerable(Of Control)
-        Return {c}.Concat(c.Controls.Cast(Of Control).SelectMany(Function(x) Tutti(x)))
     End Function
 
     ' The sample file, with three rows added (the third with a wrong VAT number), imported with
@@ -48,7 +35,7 @@ Public Class ImportaCSVTest
                 R.Quando(Function(f As Form)
                              Dim Csv = TryCast(f, frmImportaCSV)
                              If Passo Mod 2 = 1 Then
-                                 If Not Scegli(f, If(Passo = 3, Cinque, Esempio)) Then Return False
+                                 If Not Risponditore.Scegli(f, If(Passo = 3, Cinque, Esempio)) Then Return False
                              ElseIf Csv Is Nothing OrElse Not Csv.Enabled OrElse R.Messaggi.Count < Passo \ 2 Then
                                  Return False
                              ElseIf Passo = 0 Then

@@ -52,6 +52,21 @@ Public Class Risponditore
         Return True
     End Function
 
+    ''' <summary>Accepts a Mono file dialog with this file name, or a folder dialog as it opens.</summary>
+    Public Shared Function Scegli(f As Form, Optional File As String = Nothing) As Boolean
+        If f.AcceptButton Is Nothing OrElse f.GetType().Assembly IsNot GetType(Form).Assembly Then Return False
+        Dim Nome = Tutti(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        If If(File Is Nothing, Not Tutti(f).OfType(Of TreeView).Any(), Nome Is Nothing) Then Return False
+        If File IsNot Nothing Then Nome.Text = File
+        f.AcceptButton.PerformClick()
+        Return True
+    End Function
+
+    ''' <summary>The control and all the controls inside it.</summary>
+    Public Shared Function Tutti(c As Control) As IEnumerable(Of Control)
+        Return {c}.Concat(c.Controls.Cast(Of Control).SelectMany(Function(x) Tutti(x)))
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Orologio.Stop()
         Orologio.Dispose()

@@ -51,19 +51,6 @@ Public Class TelematicoTest
         Return Application.OpenForms.OfType(Of frmInvioTelematico).Single()
     End Function
 
-    ' A dialog accepted: the file name typed in, or the folder tree as it opens.
-    Private Shared Function Conferma(f As Form, Optional Testo As String = Nothing) As Boolean
-        Dim Nome = Tutti(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-        If If(Testo Is Nothing, Not Tutti(f).OfType(Of TreeView).Any(), Nome Is Nothing) Then Return False
-        If Testo IsNot Nothing Then Nome.Text = Testo
-        f.AcceptButton.PerformClick()
-        Return True
-    End Function
-
-    Private Shared Function Tutti(c As Control) As IEnumerable(Of Control)
-        Return {c}.Concat(c.Controls.Cast(Of Control).SelectMany(Function(x) Tutti(x)))
-    End Function
-
     <Fact>
     Public Sub ScriveIRecordAByZ()
         Aziende()
@@ -79,7 +66,7 @@ Public Class TelematicoTest
             Assert.Empty(Directory.GetFiles(Scrivania))
 
             ' The code behind that gate, run directly.
-            R.Quando(Function(f) Conferma(f))
+            R.Quando(Function(f) Risponditore.Scegli(f))
             GetType(frmInvioTelematico).GetMethod("ScriviFileTelematico", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Invio, Nothing)
             Dim Nome = "DI2017_" & Format(Today, "yyyyMMdd") & "_0_0"
             Assert.Equal({"Creazione file terminata. Nome file creato: " & Nome & "."}, R.Messaggi)
@@ -131,7 +118,7 @@ Public Class TelematicoTest
                                    End Sub)
                      Return True
                  End Function)
-        R.Quando(Function(f) Conferma(f, "Invio"))
+        R.Quando(Function(f) Risponditore.Scegli(f, "Invio"))
         Importa = New frmInputAzienda
         Importa.Show()
         Importa.txtImportCEE.PerformClick()
@@ -176,7 +163,7 @@ Public Class TelematicoTest
             AddHandler Anteprima.PrintPreviewControl1.Document.PrintPage, Sub() Pagine += 1
             Assert.True(Risponditore.Attendi(Function() Pagine > 0))
             Assert.False(Invio.Visible)
-            Dim Comandi = Tutti(Anteprima).OfType(Of ToolStrip).SelectMany(Function(t) t.Items.Cast(Of ToolStripItem))
+            Dim Comandi = Risponditore.Tutti(Anteprima).OfType(Of ToolStrip).SelectMany(Function(t) t.Items.Cast(Of ToolStripItem))
             Comandi.Single(Function(c) c.Text = "Due Pagine").PerformClick()
             Assert.Equal(2, Anteprima.PrintPreviewControl1.Columns)
             Comandi.Single(Function(c) c.Text = "Chiudi Anteprima").PerformClick()
