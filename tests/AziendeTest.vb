@@ -9,7 +9,8 @@ Public Class AziendeTest
     End Function
 
     ' Listed with the name joined from DENOMINAZIONE / COGNOME NOME; delete removes the company and
-    ' its declarations only; a second new company in the demo version shows the single-company
+    ' its declarations only, also after the instructions PDF was opened through rundll32's stand-in;
+    ' a second new company in the demo version shows the single-company
     ' message and creates nothing.
     <Fact>
     Public Sub ElencoEliminazioneELimiteDemo()
@@ -26,6 +27,7 @@ Public Class AziendeTest
                 Assert.Equal(2, Elenco.rptcLista.RowCount)
                 Assert.Equal("ALFA SRL", Elenco.rptcLista.GetRow(0).Cells(1).Value)
                 Assert.Equal("ROSSI MARIO", Elenco.rptcLista.GetRow(1).Cells(1).Value)
+                Elenco.cmdIstruzioni_Ministeriali.PerformClick()
 
                 Elenco.rptcLista.Row = 0
                 Elenco.cmdEliminaAzienda.PerformClick()
