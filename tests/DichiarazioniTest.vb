@@ -84,8 +84,9 @@ Public Class DichiarazioniTest
         End Using
     End Sub
 
-    ' Leaving the tax code fills the recipient; a wrong VAT number is refused unless forced, then stored
-    ' as an anomaly; type 3 needs a 2017 period; protocols are padded; customs clears the recipient.
+    ' Leaving the tax code fills the recipient (a text with quotes finds none); a wrong VAT number is
+    ' refused unless forced, then stored as an anomaly; type 3 needs a 2017 period; protocols are
+    ' padded; customs clears the recipient.
     <Fact>
     Public Sub ControlliEOpzioni()
         Using R As New Risponditore(DialogResult.No, DialogResult.Yes)
@@ -93,6 +94,9 @@ Public Class DichiarazioniTest
                 Dim M = Editor(Azienda())
                 Acquisto(M)
                 M.Activate()
+                M.txtDESTCF.Focus()
+                M.txtDESTCF.Text = "L'UNITA'"
+                M.txtPROTOCOLLO1.Focus()
                 M.txtDESTCF.Focus()
                 M.txtDESTCF.Text = "12345678903"
                 M.txtPROTOCOLLO1.Focus()

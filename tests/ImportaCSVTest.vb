@@ -20,8 +20,8 @@ Public Class ImportaCSVTest
         Return String.Join(" ", Leggi(Sql))
     End Function
 
-    ' The sample file, with three rows added (the third with a wrong VAT number), imported with
-    ' "generate": three recipients and declarations 5 to 7, the third marked. A file of five
+    ' The sample file, with three rows added (a tax code in lowercase, then a wrong VAT number),
+    ' imported with "generate": three recipients and declarations 5 to 7, only the wrong one marked. A file of five
     ' columns before it is refused and stores nothing.
     <Fact>
     Public Sub ImportaEGeneraDaFileCSV()
@@ -45,7 +45,7 @@ Public Class ImportaCSVTest
                                  f.BeginInvoke(Sub() Csv.cmdGeneraFileEsempio.PerformClick())
                              Else
                                  If Passo = 2 Then File.AppendAllText(Esempio, vbCrLf & "01234567897;01234567897;Beta Spa;;;" & vbCrLf &
-                                     "RSSMRA80A01H501U;12345678903;;Rossi;Mario;m" & vbCrLf & "02345678906;02345678906;Gamma Srl;;;")
+                                     "rssmra80a01h501u;12345678903;;Rossi;Mario;m" & vbCrLf & "02345678906;02345678906;Gamma Srl;;;")
                                  If Passo = 4 Then DopoRifiuto = Leggi("SELECT (SELECT COUNT(*) FROM ANA_DESTINATARI) + (SELECT COUNT(*) FROM AB_MODELLO)")(0)
                                  f.BeginInvoke(Sub() Csv.cmdImporta.PerformClick())
                              End If
@@ -60,7 +60,7 @@ Public Class ImportaCSVTest
                 Assert.Equal({"Creazione file ultimata.", "Nel file sono presenti 5 colonne invece che le 6 richieste. File non conforme.", "Import terminato."}, R.Messaggi)
             End Using
             Assert.Equal(2L, DopoRifiuto)
-            Assert.Equal("01234567897 02345678906 RSSMRA80A01H501U", Elenca("SELECT DESTCF FROM ANA_DESTINATARI ORDER BY DESTCF"))
+            Assert.Equal("01234567897 02345678906 rssmra80a01h501u", Elenca("SELECT DESTCF FROM ANA_DESTINATARI ORDER BY DESTCF"))
             Assert.Equal("ROSSI MARIO M", Elenca("SELECT DESTCOGNOME || ' ' || DESTNOME || ' ' || DESTSESSO FROM ANA_DESTINATARI WHERE DESTPIVA = '12345678903'"))
             Assert.Equal("4 5 6 7", Elenca("SELECT NUMERO FROM AB_MODELLO ORDER BY NUMERO"))
             Assert.Equal("02345678906", Elenca("SELECT DESTCF FROM AB_MODELLO WHERE Anomalia"))
@@ -70,13 +70,13 @@ Public Class ImportaCSVTest
         End Try
     End Sub
 
-    ' From the company's data: of three recipients, the filter leaves the two companies, both
-    ' ticked get declarations 5 and 6 with the form's amount "up to"; with no A2 option the
+    ' From the company's data: of three recipients, the filter leaves the two companies (one with
+    ' no name, sex or surname stored), both ticked get declarations 5 and 6 with the form's amount "up to"; with no A2 option the
     ' question is forced. The declaration list then shows the three declarations.
     <Fact>
     Public Sub GeneraDaiDestinatari()
         Destinatario("01234567897", "01234567897", "", "BETA SPA")
-        Destinatario("02345678906", "02345678906", "", "GAMMA SPA")
+        Aggiungi("ANA_DESTINATARI", "DESTCF", "02345678906", "DESTPIVA", "02345678906", "DESTDENOMINAZIONE", "GAMMA SPA")
         Destinatario("RSSMRA80A01H501U", "12345678903", "ROSSI", "")
         CodAnaAzienda = "1"
         Dim Elencate = -1

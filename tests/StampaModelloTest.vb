@@ -96,10 +96,11 @@ Public Class StampaModelloTest
     End Sub
 
     ' frmSceltaModello prints every ticked declaration with one clsStampaModello: a name already
-    ' taken gets "- Copia(1)"; with a template missing IniziaStampa answers False and prints nothing.
+    ' taken gets "- Copia(1)"; with a template missing IniziaStampa answers False and prints nothing;
+    ' sheets that can't be saved stop nothing.
     <Fact>
     Public Sub CopiaConNomeGiaUsatoEModelloMancante()
-        Using R As New Risponditore()
+        Using R As New Risponditore(DialogResult.Yes)
             Try
                 Dim S As New clsStampaModello
                 Assert.True(Stampa(S))
@@ -109,6 +110,17 @@ Public Class StampaModelloTest
                 Assert.False(Stampa(S))
                 Assert.Equal(2, Directory.GetFiles(Uscita).Length)
                 Assert.Empty(R.Messaggi)
+
+                ' With TEMP missing no sheet is saved: going on after the first error, the print
+                ' still ends, with an error for each sheet and for the merge.
+                File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Modelli", "Pagine", "3.pdf"), Path.Combine(Modelli, "3.pdf"))
+                Dim Temp = Environment.GetEnvironmentVariable("TEMP")
+                Environment.SetEnvironmentVariable("TEMP", Path.Combine(Uscita, "Manca"))
+                S = New clsStampaModello
+                Environment.SetEnvironmentVariable("TEMP", Temp)
+                Assert.True(Stampa(S))
+                Assert.Equal(4, R.Messaggi.Count)
+                Assert.Equal(2, Directory.GetFiles(Uscita).Length)
             Finally
                 Threading.Thread.CurrentThread.CurrentCulture = Cultura
             End Try

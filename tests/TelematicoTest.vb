@@ -21,13 +21,14 @@ Public Class TelematicoTest
         Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Desktop)
     End Sub
 
-    ' A person and a company sent by one intermediary: ROSSI's declarations 7 and 9, ACME's 8.
+    ' A person and a company sent by one intermediary: ROSSI's declarations 7 (with no goods
+    ' description stored) and 9, ACME's 8.
     Private Shared Sub Aziende()
         CodAnaAzienda = ""
         SalvaAB_AZIENDE("RSSMRA80A01H501U", "01234567890", True, "ROSSI", "MARIO", "", "ROMA", "RM", "01/01/1980", "M", "", "",
                         "", "", "", "", "", "", "", "", "", Intermediario, False, "")
         Dichiarazione("NUMERO", "7", "ACQUISTI", True, "IMPOPERAZIONE", 12345.67, "PERIODODA", "01/03/2017", "PERIODOA", "31/12/2017",
-                      "DATAIMPEGNO", "10/03/2017")
+                      "DATAIMPEGNO", "10/03/2017", "DESCRIZIONEMERCE", DBNull.Value)
         Dichiarazione("NUMERO", "9")
         CodAnaAzienda = ""
         SalvaAB_AZIENDE("12345678901", "12345678901", False, "", "", "ACME SRL", "", "", "", "", "", "", "", "", "", "", "", "", "", "",
@@ -51,10 +52,17 @@ Public Class TelematicoTest
         Return Application.OpenForms.OfType(Of frmInvioTelematico).Single()
     End Function
 
+    ' The code behind the demo gate of "Crea file", run directly; the folder dialog accepted.
+    Private Shared Sub ScriviFile(R As Risponditore, Invio As frmInvioTelematico)
+        R.Quando(Function(f) Risponditore.Scegli(f))
+        GetType(frmInvioTelematico).GetMethod("ScriviFileTelematico", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Invio, Nothing)
+    End Sub
+
+    ' The user would go on past an error message.
     <Fact>
     Public Sub ScriveIRecordAByZ()
         Aziende()
-        Using R As New Risponditore
+        Using R As New Risponditore(DialogResult.Yes)
             Dim Invio = InvioTelematico()
             Assert.Equal(3, Invio.rptcListaModelli.RowCount)
             Invio.rptcListaModelli.GetRow(0).CheckState = Janus.Windows.GridEX.RowCheckState.Checked
@@ -65,9 +73,8 @@ Public Class TelematicoTest
             Assert.True(Application.OpenForms.OfType(Of frmLicenza).Single().Visible)
             Assert.Empty(Directory.GetFiles(Scrivania))
 
-            ' The code behind that gate, run directly.
-            R.Quando(Function(f) Risponditore.Scegli(f))
-            GetType(frmInvioTelematico).GetMethod("ScriviFileTelematico", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Invio, Nothing)
+            ' The code behind that gate.
+            ScriviFile(R, Invio)
             Dim Nome = "DI2017_" & Format(Today, "yyyyMMdd") & "_0_0"
             Assert.Equal({"Creazione file terminata. Nome file creato: " & Nome & "."}, R.Messaggi)
             Dim Righe = File.ReadAllLines(Path.Combine(Scrivania, Nome))
@@ -91,6 +98,31 @@ Public Class TelematicoTest
             Assert.Equal({"9"}, Leggi("SELECT NUMERO FROM AB_MODELLO WHERE INVIATO=0"))
             Assert.Equal(1, Invio.rptcListaModelli.RowCount)
         End Using
+    End Sub
+
+    ' Past the per-file line limit (here 4: the A record and three B) the run is split into files 1
+    ' and 2 of 2, each with its A and Z records.
+    <Fact>
+    Public Sub DivideOltreIlLimiteDiRighe()
+        Dim Limite = GetSetting("DI2017", "Costanti", "LimiteRecordXFile", "")
+        Aziende()
+        Dichiarazione("NUMERO", "10")
+        Dichiarazione("NUMERO", "11")
+        Try
+            SaveSetting("DI2017", "Costanti", "LimiteRecordXFile", "4")
+            Using R As New Risponditore
+                Dim Invio = InvioTelematico()
+                For I = 0 To Invio.rptcListaModelli.RowCount - 1
+                    Invio.rptcListaModelli.GetRow(I).CheckState = Janus.Windows.GridEX.RowCheckState.Checked
+                Next
+                ScriviFile(R, Invio)
+                Dim Nome = "DI2017_" & Format(Today, "yyyyMMdd") & "_"
+                Assert.Equal({"Creazione file terminata. Creati 2 file con nome: " & Nome & "X_2."}, R.Messaggi)
+                Assert.Equal({5, 4}, {File.ReadAllLines(Path.Combine(Scrivania, Nome & "1_2")).Length, File.ReadAllLines(Path.Combine(Scrivania, Nome & "2_2")).Length})
+            End Using
+        Finally
+            If Limite = "" Then DeleteSetting("DI2017", "Costanti", "LimiteRecordXFile") Else SaveSetting("DI2017", "Costanti", "LimiteRecordXFile", Limite)
+        End Try
     End Sub
 
     ' A line of the file: its type and these values at their columns, 1898 characters.

@@ -13,6 +13,8 @@ Module basCheckCFPIVA
 
         'assumo vero
         CheckCodFiscale = True
+        ' The tables below list capitals only, so a code typed in lowercase is read as capitals.
+        aValue = UCase(aValue)
         If IsNumeric(aValue) Then
             If Len(aValue) = 11 Then
                 CheckCodFiscale = CheckPartitaIVA(aValue, "IT")

@@ -344,14 +344,16 @@ Fine:
         Dim Cont As Integer
 
         ' Each single quote is doubled so the value can sit inside a '...' SQL literal. Cont then
-        ' skips the inserted quote so it is not doubled again. Example: l'Aquila becomes
-        ' l''Aquila.
-        For Cont = 1 To Len(Par)
+        ' skips the inserted quote so it is not doubled again, and the length is read again at
+        ' each step, as it grows. Example: l'Aquila becomes l''Aquila.
+        Cont = 1
+        Do While Cont <= Len(Par)
             If Mid(Par, Cont, 1) = "'" Then
                 Par = Left(Par, Cont) & "'" & Mid(Par, Cont + 1)
                 Cont = Cont + 1
             End If
-        Next Cont
+            Cont = Cont + 1
+        Loop
         FmtSQLPar = Par
     End Function
     Public Function CreateSchemaFile(ByVal sPath As String, ByVal sFileName As String, ByVal iNCampi As Integer) As Boolean

@@ -211,9 +211,9 @@ Public Class frmGeneraModelliDaAnag
 
                         ' This must run before GeneraDichiarazione for the same row, because the
                         ' saved Anomalia field takes whatever value this call leaves in the shared
-                        ' flag.
-                        ControllaDatiAnomalia(APRODIC.Cells("DESTCF").Value, APRODIC.Cells("DESTPIVA").Value, APRODIC.Cells("DESTCOGNOME").Value, APRODIC.Cells("DESTNOME").Value, APRODIC.Cells("DESTDENOMINAZIONE").Value, DESTSESSO)
-                        GeneraDichiarazione(APRODIC.Cells("DESTCF").Value, APRODIC.Cells("DESTPIVA").Value, APRODIC.Cells("DESTCOGNOME").Value, APRODIC.Cells("DESTNOME").Value, APRODIC.Cells("DESTDENOMINAZIONE").Value, DESTSESSO, NRDIC)
+                        ' flag. A null cell is passed as "", like DESTSESSO.
+                        ControllaDatiAnomalia(APRODIC.Cells("DESTCF").Value & "", APRODIC.Cells("DESTPIVA").Value & "", APRODIC.Cells("DESTCOGNOME").Value & "", APRODIC.Cells("DESTNOME").Value & "", APRODIC.Cells("DESTDENOMINAZIONE").Value & "", DESTSESSO)
+                        GeneraDichiarazione(APRODIC.Cells("DESTCF").Value & "", APRODIC.Cells("DESTPIVA").Value & "", APRODIC.Cells("DESTCOGNOME").Value & "", APRODIC.Cells("DESTNOME").Value & "", APRODIC.Cells("DESTDENOMINAZIONE").Value & "", DESTSESSO, NRDIC)
 
                         ' The number advances only for checked rows, so chosen recipients get
                         ' consecutive numbers. For example, starting at 5 with three checked rows

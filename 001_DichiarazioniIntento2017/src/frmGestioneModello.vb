@@ -134,6 +134,7 @@ errGest:
                 If Not IsDBNull(adoDatiAnag.Fields("INTCF").Value) Then txtINTCF.Text = adoDatiAnag.Fields("INTCF").Value
 
             End If
+            adoDatiAnag.Close()
         End If
 Exit Sub
 errGest:
@@ -306,7 +307,7 @@ errGest:
             adoRicerca.Open("SELECT * FROM [AB_MODELLO] WHERE CodiceAz='" & Replace(CodAnaAzienda, "'", "''") & "'", Base)
             If Not adoRicerca.EOF Then
                 ' Cancel leaves this form open with the data already saved.
-                If frmSceltaModello.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+                If frmSceltaModello.ShowDialog() = Windows.Forms.DialogResult.Cancel Then adoRicerca.Close() : Exit Sub
                 If RisultatoRicerca = "" Then
                     ' An empty RisultatoRicerca is passed on as 0, the same value used when the
                     ' company has no declarations.

@@ -368,9 +368,9 @@ ERR_SalvaModello:
                     riga = MyReader.ReadLine()
                     If Not riga Is Nothing Then
                         If Trim(riga) <> "" Then
-                            ' Only the first line read can fail this check, because Inizio is
-                            ' cleared after every iteration. The 20-character literal must match
-                            ' columns 1 to 20 exactly, spaces included.
+                            ' Only the first non-blank line can fail this check, because Inizio
+                            ' is cleared after it. The 20-character literal must match columns 1
+                            ' to 20 exactly, spaces included.
                             If Mid(riga, 1, 20) <> "A              IVI15" Then
                                 If Inizio = True Then
                                     RitornoFunzione = False
@@ -380,9 +380,9 @@ ERR_SalvaModello:
                                     Exit Try
                                 End If
                             End If
+                            Inizio = False
                         End If
                     End If
-                    Inizio = False
                 Loop While Not riga Is Nothing
                 'chiudo il file
                 MyReader.Close()

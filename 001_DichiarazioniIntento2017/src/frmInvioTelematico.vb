@@ -482,10 +482,11 @@ Gest_Errore:
                             End If
                             'Apertura file
                             wNomeFile = My.Computer.FileSystem.OpenTextFileWriter(NomeFileTelematico, False, System.Text.Encoding.ASCII)
-                            ' The count restarts at 0 and then includes the new file's A header.
-                            ' The same sender code and intermediary choice are reused, so every
+                            ' The counts restart at 0: the lines, which then include the new file's
+                            ' A header, and the B records for its Z trailer. The same sender code and intermediary choice are reused, so every
                             ' file in a run has the same header.
                             NRecordScritto = 0
+                            NRecordMB = 0
                             wNomeFile.WriteLine(RecordAdiTesta(RecordAZ))
                             NRecordScritto = NRecordScritto + 1
                         End If
@@ -646,7 +647,9 @@ Gest_Errore:
     ''' right. Text longer than the width is cut: "AN", "CF", "VP" and "DT" keep the left part, "NU"
     ''' keeps the right part.
     ''' </summary>
-    Private Function FormattaStringaCPosizionali(ByVal Stringa As String, ByVal Lung As Integer, ByVal Tipo As String) As String
+    Private Function FormattaStringaCPosizionali(ByVal Valore As Object, ByVal Lung As Integer, ByVal Tipo As String) As String
+        ' A null field is written as an empty one.
+        Dim Stringa As String = Valore & ""
         Dim NSpazi As Integer = 0
         Dim StrZeri As String
         Dim I As Integer
@@ -859,8 +862,8 @@ Gest_Errore:
             End If
         Next
         'Modifica del 25/01/2015
-        'Se il totale dei moduli da inviare è 1, ricalcolo il totale moduli + (2) sezioni comuni
-        If NSelezionati = 1 Then
+        'Se ci sono moduli da inviare, ricalcolo il totale moduli + (2) sezioni comuni
+        If NSelezionati >= 1 Then
             For I = 0 To rptcListaModelli.RowCount - 1
                 rptcListaModelli.Row = I
                 DIAtt = rptcListaModelli.SelectedItems(0).GetRow()

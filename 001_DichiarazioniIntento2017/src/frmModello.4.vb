@@ -295,14 +295,14 @@ Partial Public Class frmModello
         End If
 
         If optDicRif3.Checked = True Then
-            If txtPERIODODA.Text = "" Then
+            If Trim(txtPERIODODA.Text) = "" Then
                 MsgBox("Indicare il periodo.", MsgBoxStyle.Exclamation, "Controllo")
                 tabModello.TabPages("UiTabPageDichiarazione").Selected = True
                 txtPERIODODA.Focus()
                 ControllaDati = False
                 Exit Function
             End If
-            If txtPERIODOA.Text = "" Then
+            If Trim(txtPERIODOA.Text) = "" Then
                 MsgBox("Indicare il periodo.", MsgBoxStyle.Exclamation, "Controllo")
                 tabModello.TabPages("UiTabPageDichiarazione").Selected = True
                 txtPERIODOA.Focus()

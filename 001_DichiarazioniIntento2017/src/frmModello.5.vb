@@ -8,8 +8,9 @@ Partial Public Class frmModello
         Select Case e.Command.Key
             Case "cmdCambiaModello"
                 ' Setting this before Close makes FormClosing ask whether to save, and then open
-                ' frmGestioneModello.
+                ' frmGestioneModello, even after a send that was cancelled.
                 ControllaUscita = True
+                InviaFile = False
                 'Mi cambia il modello, quindi do avviso se necessario
                 On Error Resume Next
                 Me.Close()
@@ -180,7 +181,7 @@ errExit:
             ' radio button changed.
             optDicRif_CheckedChanged(Nothing, Nothing)
         Else
-            optDicRif3.Enabled = True
+            optDicRif3.Enabled = Not chkPOST0103.Checked
         End If
     End Sub
     ''' <summary>
@@ -336,7 +337,7 @@ errExit:
             If optDicRif3.Checked Then optDicRif1.Checked = True
             optDicRif3.Enabled = False
         Else
-            optDicRif3.Enabled = True
+            optDicRif3.Enabled = Not optIMPORTAZIONI.Checked
         End If
     End Sub
 

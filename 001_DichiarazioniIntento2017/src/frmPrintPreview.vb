@@ -9,6 +9,7 @@ Public Class frmPrintPreview
 
     Protected Overrides Sub OnClosed(ByVal e As EventArgs)
         mOwnerForm.Show()
+        MyBase.OnClosed(e)
     End Sub
 
     Friend Sub New()
@@ -87,9 +88,10 @@ Public Class frmPrintPreview
                     ' results in an increased preview control in the dialog!
                     Dim t As PrintDocument = Nothing
                     t = Me.PrintPreviewControl1.Document
-                    ' Assigning the same document again makes the control rebuild its preview
-                    ' pages, so the new page settings show up.
+                    ' Assigning the same document again does not rebuild the preview pages;
+                    ' invalidating the preview does, so the new page settings show up.
                     Me.PrintPreviewControl1.Document = t
+                    Me.PrintPreviewControl1.InvalidatePreview()
                 End If
             Case "rcmdPrint"
                 ' Any result other than Cancel goes on to print.

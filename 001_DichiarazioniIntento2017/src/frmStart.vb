@@ -63,6 +63,7 @@ Public NotInheritable Class frmStart
             Me.Enabled = True
             openfiledialogDatabase.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
             openfiledialogDatabase.ShowDialog()
+            Me.Enabled = False
             ' The dialog starts with FileName "Dati2017.mdb", so an unchanged name, including
             ' after cancel, ends the program.
             If openfiledialogDatabase.FileName <> "Dati2017.mdb" Then

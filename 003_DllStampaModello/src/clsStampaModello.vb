@@ -281,10 +281,11 @@ Public Class clsStampaModello
         Exit Function
 errori:
         ' Unless the handler answers "N", execution continues after the failing statement. On "N"
-        ' the function returns its current value.
+        ' the function returns its current value, and the connection is closed with its recordset.
         If GestioneERRORE(Err.Number, Err.Description, "InizioStampa", False) <> "N" Then
             Resume Next
         End If
+        If Not Base Is Nothing Then Base.Close() : Base = Nothing
         Cursor.Current = Cursors.Default
     End Function
 
@@ -408,14 +409,15 @@ errori:
         swel.Text = Format(FrmL.lstvLista.Items.Count, "000")
         succPanel.SubItems.Add(swel)
         FrmL.lstvLista.Items.Add(succPanel)
-        ' Returns only once the saved file is visible on disk. There is no time limit on this
-        ' wait.
+        ' Returns once the saved file is visible on disk, or after five seconds when it never
+        ' appears, as when saving failed and the handler resumed here.
+        Dim Limite As Date = Now.AddSeconds(5)
         Do 'controllo se il file è stato salvato
             If File.Exists(N) = True Then
                 Exit Do
             End If
 
-        Loop
+        Loop Until Now > Limite
         Threading.Thread.Sleep(1000)
         frmProg.Refresh()
 
