@@ -21,8 +21,8 @@ Public Class ImportaCSVTest
     End Function
 
     ' The sample file, with three rows added (a tax code in lowercase, then a wrong VAT number),
-    ' imported with "generate": three recipients and declarations 5 to 7, only the wrong one marked. A file of five
-    ' columns before it is refused and stores nothing.
+    ' imported with "generate": three recipients and declarations 5 to 7, only the wrong one
+    ' marked. A file of five columns before it is refused and stores nothing.
     <Fact>
     Public Sub ImportaEGeneraDaFileCSV()
         Dim Cartella = Path.GetDirectoryName(CartellaDtb)
@@ -71,8 +71,8 @@ Public Class ImportaCSVTest
     End Sub
 
     ' From the company's data: of three recipients, the filter leaves the two companies (one with
-    ' no name, sex or surname stored), both ticked get declarations 5 and 6 with the form's amount "up to"; with no A2 option the
-    ' question is forced. The declaration list then shows the three declarations.
+    ' no name, sex or surname stored), both ticked get declarations 5 and 6 with the form's amount
+    ' "up to"; with no A2 option the question is forced. The declaration list then shows the three declarations.
     <Fact>
     Public Sub GeneraDaiDestinatari()
         Destinatario("01234567897", "01234567897", "", "BETA SPA")

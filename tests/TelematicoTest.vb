@@ -58,7 +58,8 @@ Public Class TelematicoTest
         GetType(frmInvioTelematico).GetMethod("ScriviFileTelematico", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Invio, Nothing)
     End Sub
 
-    ' The user would go on past an error message.
+    ' A B record for each ticked declaration, its fields at their columns; the user would go on
+    ' past an error message.
     <Fact>
     Public Sub ScriveIRecordAByZ()
         Aziende()

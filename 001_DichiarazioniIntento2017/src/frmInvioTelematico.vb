@@ -483,8 +483,9 @@ Gest_Errore:
                             'Apertura file
                             wNomeFile = My.Computer.FileSystem.OpenTextFileWriter(NomeFileTelematico, False, System.Text.Encoding.ASCII)
                             ' The counts restart at 0: the lines, which then include the new file's
-                            ' A header, and the B records for its Z trailer. The same sender code and intermediary choice are reused, so every
-                            ' file in a run has the same header.
+                            ' A header, and the B records for its Z trailer. The same sender code
+                            ' and intermediary choice are reused, so every file in a run has the
+                            ' same header.
                             NRecordScritto = 0
                             NRecordMB = 0
                             wNomeFile.WriteLine(RecordAdiTesta(RecordAZ))

@@ -285,7 +285,7 @@ errori:
         If GestioneERRORE(Err.Number, Err.Description, "InizioStampa", False) <> "N" Then
             Resume Next
         End If
-        If Not Base Is Nothing Then Base.Close() : Base = Nothing
+        If Not Base Is Nothing Then Base.Close : Base = Nothing
         Cursor.Current = Cursors.Default
     End Function
 
