@@ -12,9 +12,8 @@ Public Class frmGeneraModelliDaAnag
         ' Chiamata richiesta da Progettazione Windows Form.
         InitializeComponent()
 
-        ' Comparing Now with a string converts the string to a date using the current culture, so
-        ' it means 1 March only where dates are read day first.
-        If Now >= "01/03/2017" Then
+        ' DateSerial gives 1 March 2017 whatever the regional date order.
+        If Now >= DateSerial(2017, 3, 1) Then
             chkPOST0103.Checked = True
         Else
             chkPOST0103.Checked = False

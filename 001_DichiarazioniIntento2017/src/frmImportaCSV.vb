@@ -6,9 +6,9 @@ Public Class frmImportaCSV
         ' Chiamata richiesta da Progettazione Windows Form.
         InitializeComponent()
 
-        ' CDate parses this string with the current culture. The designer default (checked) is
-        ' replaced by the result of this comparison.
-        If Now >= CDate("01/03/2017") Then
+        ' DateSerial gives 1 March 2017 whatever the regional date order. The designer default
+        ' (checked) is replaced by the result of this comparison.
+        If Now >= DateSerial(2017, 3, 1) Then
             chkPOST0103.Checked = True
         Else
             chkPOST0103.Checked = False

@@ -12,10 +12,9 @@ Partial Public Class frmModello
     Public Sub New()
         InitializeComponent()
 
-        ' The string becomes a Date under the current culture, so it means 1 March 2017 only with
-        ' a day-first date order. The time of day is included, so all of 1 March counts as on or
-        ' after.
-        If Now >= "01/03/2017" Then
+        ' DateSerial gives 1 March 2017 whatever the regional date order. The time of day is
+        ' included, so all of 1 March counts as on or after.
+        If Now >= DateSerial(2017, 3, 1) Then
             ' This must follow InitializeComponent, which creates the checkbox.
             chkPOST0103.Checked = True
         Else
