@@ -46,13 +46,13 @@ Public Class clsStampaModello
 
     End Function
     ''' <summary>
-    ''' Apre Fomaccetta
+    ''' Apre il form di attesa
     ''' </summary>
     Public Sub ApriFormAttesa()
         frmProg.Show()
     End Sub
     ''' <summary>
-    ''' Chiude Form accetta
+    ''' Chiude il form di attesa
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub ChiudiFormAttesa()
@@ -60,14 +60,14 @@ Public Class clsStampaModello
         frmProg.Dispose()
     End Sub
     ''' <summary>
-    ''' Fucntion che controllo proecess
+    ''' Crea i fogli della dichiarazione dai modelli PDF
     ''' </summary>
-    ''' <param name="Path">La cartella Sola dove si trovanoi file "I Modello</param>
+    ''' <param name="Path">La cartella dove si trovano i modelli PDF</param>
     ''' <param name="Idc">ID salvato in locale</param>
-    ''' <param name="ConnnessioneVista">Connessione al DB</param>
+    ''' <param name="ConnessioneVista">Connessione al DB</param>
     ''' <param name="CodiceAzienda">CoseAZ  in caso se non fosse settato il prova</param>
     ''' <returns></returns>
-    Public Function IniziaStampa(Path As String, Idc As String, ConnnessioneVista As String, CodiceAzienda As String) As Boolean
+    Public Function IniziaStampa(Path As String, Idc As String, ConnessioneVista As String, CodiceAzienda As String) As Boolean
         Dim D(71) As String
         Dim Foglio3(13) As String
         Dim RsT As New ADODB.Recordset
@@ -81,12 +81,12 @@ Public Class clsStampaModello
 
         PathModelli = Path
 
-        ApriDataBase(ConnnessioneVista)
+        ApriDataBase(ConnessioneVista)
         ' Cleared so the merge uses only sheets created by this call.
         FrmL.lstvLista.Items.Clear()
         ' The presence of this file beside the executable switches on test mode.
         If File.Exists(Application.StartupPath & "\DichiarazioniIntento2017.sln") = True Then
-            Prova = 1
+            Prova = True
         End If
 
 
@@ -378,11 +378,11 @@ errori:
     ''' <summary>
     ''' Salva File
     ''' </summary>
-    ''' <param name="FileP">Nome File PDF</param>
-    Private Sub SalvaFile(ByVal FileP As PDFCreatorPilotLib.PDFDocument4)
+    ''' <param name="Foglio">Documento PDF del foglio</param>
+    Private Sub SalvaFile(ByVal Foglio As PDFCreatorPilotLib.PDFDocument4)
         Dim N As String = ""
-        Dim succPanel As New ListViewItem
-        Dim swel As New ListViewItem.ListViewSubItem
+        Dim VoceFoglio As New ListViewItem
+        Dim IndiceFoglio As New ListViewItem.ListViewSubItem
         On Error GoTo errori
 
         ' The file name is the current date and time with separators and spaces removed, so it
@@ -393,7 +393,6 @@ errori:
         N = Replace(N, "\", "")
         N = Replace(N, ":", "")
         N = Replace(N, ".", "")
-        N = Replace(N, ".", "")
         N = Replace(N, " ", "")
         N = Trim(N) & "PDF00.pdf"
 
@@ -401,14 +400,14 @@ errori:
         If File.Exists(N) = True Then
             Kill(N)
         End If
-        FileP.SaveToFile(N)
+        Foglio.SaveToFile(N)
 
-        succPanel.Text = N
+        VoceFoglio.Text = N
         ' The second column holds the zero-based position in the list as three digits: "000",
         ' "001", "002".
-        swel.Text = Format(FrmL.lstvLista.Items.Count, "000")
-        succPanel.SubItems.Add(swel)
-        FrmL.lstvLista.Items.Add(succPanel)
+        IndiceFoglio.Text = Format(FrmL.lstvLista.Items.Count, "000")
+        VoceFoglio.SubItems.Add(IndiceFoglio)
+        FrmL.lstvLista.Items.Add(VoceFoglio)
         ' Returns once the saved file is visible on disk, or after five seconds when it never
         ' appears, as when saving failed and the handler resumed here.
         Dim Limite As Date = Now.AddSeconds(5)
@@ -452,10 +451,10 @@ errori:
     ''' Creo foglio 1
     ''' </summary>
     Public Sub CreaFoglio1()
-        Dim File As New PDFCreatorPilotLib.PDFDocument4
-        File.SetLicenseData("YOUR_LICENSE_NAME", "YOUR_LICENSE_KEY")
-        File.Open(PathModelli & "\1.pdf")
-        SalvaFile(File)
+        Dim Foglio As New PDFCreatorPilotLib.PDFDocument4
+        Foglio.SetLicenseData("YOUR_LICENSE_NAME", "YOUR_LICENSE_KEY")
+        Foglio.Open(PathModelli & "\1.pdf")
+        SalvaFile(Foglio)
 
 
     End Sub
@@ -467,49 +466,49 @@ errori:
     ''' <remarks></remarks>
     Public Sub CreaFoglio2(ByVal Dato() As String, ByVal Ante0103 As Boolean)
         Dim X As Integer
-        Dim File As New PDFCreatorPilotLib.PDFDocument4
-        File.SetLicenseData("YOUR_LICENSE_NAME", "YOUR_LICENSE_KEY")
+        Dim Foglio As New PDFCreatorPilotLib.PDFDocument4
+        Foglio.SetLicenseData("YOUR_LICENSE_NAME", "YOUR_LICENSE_KEY")
         If Ante0103 = True Then
-            File.Open(PathModelli & "\2_Ante0103.pdf")
+            Foglio.Open(PathModelli & "\2_Ante0103.pdf")
         Else
-            File.Open(PathModelli & "\2.pdf")
+            Foglio.Open(PathModelli & "\2.pdf")
         End If
 
         ' A monospaced font keeps one character per box aligned.
-        X = File.AddFont("Lucida Console")
-        File.UseFont(X, 8)
-        File.ShowTextAt(456, 87, Dato(1))
-        File.ShowTextAt(523, 87, Dato(2))
+        X = Foglio.AddFont("Lucida Console")
+        Foglio.UseFont(X, 8)
+        Foglio.ShowTextAt(456, 87, Dato(1))
+        Foglio.ShowTextAt(523, 87, Dato(2))
 
-        File.ShowTextAt(120, 183, Dato(5))
-        File.ShowTextAt(360, 183, Dato(6))
-        File.ShowTextAt(120, 219, Dato(7))
-        File.ShowTextAt(360, 219, Dato(8))
-        File.ShowTextAt(552, 220, Dato(9))
-        File.ShowTextAt(129, 255, Dato(10))
-        File.ShowTextAt(158, 255, Dato(11))
-        File.ShowTextAt(194, 255, Dato(12))
-        File.ShowTextAt(242, 255, Dato(13))
-        File.ShowTextAt(532, 255, Dato(14))
-
-
-        File.ShowTextAt(120, 291, Dato(15))
-        File.ShowTextAt(360, 291, Dato(16))
-        File.ShowTextAt(409, 291, Dato(17))
-        File.ShowTextAt(120, 326, Dato(18))
-        File.ShowTextAt(360, 326, Dato(19))
-        File.ShowTextAt(552, 327, Dato(20))
-        File.ShowTextAt(129, 362, Dato(21))
-        File.ShowTextAt(158, 362, Dato(22))
-        File.ShowTextAt(194, 362, Dato(23))
-        File.ShowTextAt(242, 362, Dato(24))
-        File.ShowTextAt(532, 362, Dato(25))
-        File.ShowTextAt(157, 399, Dato(26))
-        File.ShowTextAt(277, 399, Dato(27))
+        Foglio.ShowTextAt(120, 183, Dato(5))
+        Foglio.ShowTextAt(360, 183, Dato(6))
+        Foglio.ShowTextAt(120, 219, Dato(7))
+        Foglio.ShowTextAt(360, 219, Dato(8))
+        Foglio.ShowTextAt(552, 220, Dato(9))
+        Foglio.ShowTextAt(129, 255, Dato(10))
+        Foglio.ShowTextAt(158, 255, Dato(11))
+        Foglio.ShowTextAt(194, 255, Dato(12))
+        Foglio.ShowTextAt(242, 255, Dato(13))
+        Foglio.ShowTextAt(532, 255, Dato(14))
 
 
-        File.ShowTextAt(157, 434, Dato(28))
-        File.ShowTextAt(222, 434, Dato(29))
+        Foglio.ShowTextAt(120, 291, Dato(15))
+        Foglio.ShowTextAt(360, 291, Dato(16))
+        Foglio.ShowTextAt(409, 291, Dato(17))
+        Foglio.ShowTextAt(120, 326, Dato(18))
+        Foglio.ShowTextAt(360, 326, Dato(19))
+        Foglio.ShowTextAt(552, 327, Dato(20))
+        Foglio.ShowTextAt(129, 362, Dato(21))
+        Foglio.ShowTextAt(158, 362, Dato(22))
+        Foglio.ShowTextAt(194, 362, Dato(23))
+        Foglio.ShowTextAt(242, 362, Dato(24))
+        Foglio.ShowTextAt(532, 362, Dato(25))
+        Foglio.ShowTextAt(157, 399, Dato(26))
+        Foglio.ShowTextAt(277, 399, Dato(27))
+
+
+        Foglio.ShowTextAt(157, 434, Dato(28))
+        Foglio.ShowTextAt(222, 434, Dato(29))
 
         ' Boxes are 14 apart: D(30)..D(45) land at x 236..446.
         Dim P As Short = 222
@@ -519,22 +518,22 @@ errori:
         For X = 2 To 17
             P = P + 14
             pV = pV + 1
-            File.ShowTextAt(P, 434, Dato(pV))
+            Foglio.ShowTextAt(P, 434, Dato(pV))
         Next
-        File.ShowTextAt(482, 434, Dato(47))
+        Foglio.ShowTextAt(482, 434, Dato(47))
         P = 482
         pV = 47
         ' D(48)..D(52) land at x 496..552, following D(47) at 482.
         For X = 1 To 5
             P = P + 14
             pV = pV + 1
-            File.ShowTextAt(P, 434, Dato(pV))
+            Foglio.ShowTextAt(P, 434, Dato(pV))
         Next
 
-        File.ShowTextAt(545, 459, Dato(53))
-        File.ShowTextAt(167, 476, Dato(54))
-        File.ShowTextAt(306, 476, Dato(55))
-        File.ShowTextAt(225, 505, Dato(56))
+        Foglio.ShowTextAt(545, 459, Dato(53))
+        Foglio.ShowTextAt(167, 476, Dato(54))
+        Foglio.ShowTextAt(306, 476, Dato(55))
+        Foglio.ShowTextAt(225, 505, Dato(56))
 
         A = ""
         B = ""
@@ -552,8 +551,8 @@ errori:
             End If
         End If
 
-        File.ShowTextAt(270, 543, FormattaADestra(A, 15, 0))
-        File.ShowTextAt(354, 543, B)
+        Foglio.ShowTextAt(270, 543, FormattaADestra(A, 15, 0))
+        Foglio.ShowTextAt(354, 543, B)
 
 
         A = ""
@@ -568,39 +567,39 @@ errori:
                 B = "00"
             End If
         End If
-        File.ShowTextAt(270, 568, FormattaADestra(A, 15, 0))
-        File.ShowTextAt(354, 568, B)
+        Foglio.ShowTextAt(270, 568, FormattaADestra(A, 15, 0))
+        Foglio.ShowTextAt(354, 568, B)
         ' Only the older template has the period from/to row at height 590. On the newer one,
         ' every later field sits 26 higher, for example 663 becomes 637.
         If Ante0103 = True Then
-            File.ShowTextAt(281, 590, Dato(59))
-            File.ShowTextAt(308, 590, Dato(60))
-            File.ShowTextAt(340, 590, Dato(61))
-            File.ShowTextAt(416, 590, Dato(62))
-            File.ShowTextAt(442, 590, Dato(63))
-            File.ShowTextAt(476, 590, Dato(64))
-            File.ShowTextAt(120, 616, Dato(65))
-            File.ShowTextAt(122, 663, Dato(66))
-            File.ShowTextAt(360, 663, Dato(67))
-            File.ShowTextAt(122, 698, Dato(68))
-            File.ShowTextAt(360, 698, Dato(69))
-            File.ShowTextAt(550, 700, Dato(70))
-            File.ShowTextAt(388, 729, Dato(71))
+            Foglio.ShowTextAt(281, 590, Dato(59))
+            Foglio.ShowTextAt(308, 590, Dato(60))
+            Foglio.ShowTextAt(340, 590, Dato(61))
+            Foglio.ShowTextAt(416, 590, Dato(62))
+            Foglio.ShowTextAt(442, 590, Dato(63))
+            Foglio.ShowTextAt(476, 590, Dato(64))
+            Foglio.ShowTextAt(120, 616, Dato(65))
+            Foglio.ShowTextAt(122, 663, Dato(66))
+            Foglio.ShowTextAt(360, 663, Dato(67))
+            Foglio.ShowTextAt(122, 698, Dato(68))
+            Foglio.ShowTextAt(360, 698, Dato(69))
+            Foglio.ShowTextAt(550, 700, Dato(70))
+            Foglio.ShowTextAt(388, 729, Dato(71))
 
 
         Else
-            File.ShowTextAt(120, 590, Dato(65))
-            File.ShowTextAt(122, 637, Dato(66))
-            File.ShowTextAt(360, 637, Dato(67))
-            File.ShowTextAt(122, 672, Dato(68))
-            File.ShowTextAt(360, 672, Dato(69))
-            File.ShowTextAt(550, 674, Dato(70))
-            File.ShowTextAt(388, 703, Dato(71))
+            Foglio.ShowTextAt(120, 590, Dato(65))
+            Foglio.ShowTextAt(122, 637, Dato(66))
+            Foglio.ShowTextAt(360, 637, Dato(67))
+            Foglio.ShowTextAt(122, 672, Dato(68))
+            Foglio.ShowTextAt(360, 672, Dato(69))
+            Foglio.ShowTextAt(550, 674, Dato(70))
+            Foglio.ShowTextAt(388, 703, Dato(71))
         End If
 
 
 
-        SalvaFile(File)
+        SalvaFile(Foglio)
 
     End Sub
     ''' <summary>
@@ -609,27 +608,27 @@ errori:
     ''' <param name="Dato">compila campi</param>
     Public Sub CreaFoglio3(ByVal Dato() As String)
         Dim X As Integer
-        Dim File As New PDFCreatorPilotLib.PDFDocument4
-        File.SetLicenseData("YOUR_LICENSE_NAME", "YOUR_LICENSE_KEY")
-        File.Open(PathModelli & "\3.pdf")
-        X = File.AddFont("Lucida Console")
-        File.UseFont(X, 8)
+        Dim Foglio As New PDFCreatorPilotLib.PDFDocument4
+        Foglio.SetLicenseData("YOUR_LICENSE_NAME", "YOUR_LICENSE_KEY")
+        Foglio.Open(PathModelli & "\3.pdf")
+        X = Foglio.AddFont("Lucida Console")
+        Foglio.UseFont(X, 8)
         'scrrivo
-        File.ShowTextAt(156, 111, Dato(1))
-        File.ShowTextAt(250, 111, Dato(2))
-        File.ShowTextAt(250, 146, Dato(3))
-        File.ShowTextAt(146, 180, Dato(4))
-        File.ShowTextAt(241, 180, Dato(5))
-        File.ShowTextAt(336, 180, Dato(6))
-        File.ShowTextAt(429, 180, Dato(7))
-        File.ShowTextAt(523, 180, Dato(8))
-        File.ShowTextAt(121, 217, Dato(9))
-        File.ShowTextAt(126, 256, Dato(10))
-        File.ShowTextAt(156, 256, Dato(11))
-        File.ShowTextAt(195, 256, Dato(12))
+        Foglio.ShowTextAt(156, 111, Dato(1))
+        Foglio.ShowTextAt(250, 111, Dato(2))
+        Foglio.ShowTextAt(250, 146, Dato(3))
+        Foglio.ShowTextAt(146, 180, Dato(4))
+        Foglio.ShowTextAt(241, 180, Dato(5))
+        Foglio.ShowTextAt(336, 180, Dato(6))
+        Foglio.ShowTextAt(429, 180, Dato(7))
+        Foglio.ShowTextAt(523, 180, Dato(8))
+        Foglio.ShowTextAt(121, 217, Dato(9))
+        Foglio.ShowTextAt(126, 256, Dato(10))
+        Foglio.ShowTextAt(156, 256, Dato(11))
+        Foglio.ShowTextAt(195, 256, Dato(12))
         ' Foglio3(0) is never printed. Fields 1..13 map to the boxes of page 3.
-        File.ShowTextAt(364, 252, Dato(13))
-        SalvaFile(File)
+        Foglio.ShowTextAt(364, 252, Dato(13))
+        SalvaFile(Foglio)
 
 
     End Sub
