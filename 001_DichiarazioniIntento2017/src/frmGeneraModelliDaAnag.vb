@@ -110,7 +110,7 @@ Public Class frmGeneraModelliDaAnag
         Me.UiStatusBar.Panels("pgbTempo").ProgressBarMinValue = 0
         Me.UiStatusBar.Panels("pgbTempo").ProgressBarValue = 0
 
-        lblANNODICHIARAZIONE.Text = 2017L
+        lblANNODICHIARAZIONE.Text = ANNOLAVORO
 
         ImpostaPrimoNumeroLibero()
 
@@ -162,11 +162,11 @@ Public Class frmGeneraModelliDaAnag
             ' The period is prefilled with the whole declaration year only when a field is empty,
             ' so dates already entered survive switching options.
             If txtPERIODODA.Text = "" Then
-                txtPERIODODA.Text = "01/01/" & 2017L
+                txtPERIODODA.Text = "01/01/" & ANNOLAVORO
             End If
             txtPERIODODA.Enabled = True
             If txtPERIODOA.Text = "" Then
-                txtPERIODOA.Text = "31/12/" & 2017L
+                txtPERIODOA.Text = "31/12/" & ANNOLAVORO
             End If
             txtPERIODOA.Enabled = True
         End If
@@ -274,7 +274,7 @@ Public Class frmGeneraModelliDaAnag
         End If
         oRs.Fields("INVIATO").Value = False
         oRs.Fields("NUMERO").Value = NRdic
-        oRs.Fields("ANNO").Value = 2017L
+        oRs.Fields("ANNO").Value = ANNOLAVORO
         oRs.Fields("INTEGRATIVA").Value = False
         oRs.Fields("PROTOCOLLO1").Value = ""
         oRs.Fields("PROTOCOLLO2").Value = ""
@@ -401,7 +401,7 @@ Errore:
             Else
                 ' Year converts the text with the current culture. Both period dates must fall in
                 ' the declaration year 2017.
-                If Year(txtPERIODODA.Text) <> 2017L Then
+                If Year(txtPERIODODA.Text) <> ANNOLAVORO Then
                     MsgBox("La data di inzio periodo non è compresa nell'anno della dichiarazione.", MsgBoxStyle.Exclamation, "Controllo")
                     txtPERIODODA.Focus()
                     ControllaDati = False
@@ -416,7 +416,7 @@ Errore:
                 ControllaDati = False
                 Exit Function
             Else
-                If Year(txtPERIODOA.Text) <> 2017L Then
+                If Year(txtPERIODOA.Text) <> ANNOLAVORO Then
                     MsgBox("La data di fine periodo non è compresa nell'anno della dichiarazione.", MsgBoxStyle.Exclamation, "Controllo")
                     txtPERIODOA.Focus()
                     ControllaDati = False

@@ -64,7 +64,7 @@ Public Class frmImportaCSV
 
         ' The year is fixed at 2017. The same year is written to ANNO and required of the period
         ' dates in ControllaDati.
-        lblANNODICHIARAZIONE.Text = 2017
+        lblANNODICHIARAZIONE.Text = ANNOLAVORO
 
         ImpostaPrimoNumeroLibero()
 
@@ -338,10 +338,10 @@ Errore:
             txtIMPFINOACONCORRENZA.Value = 0
             txtIMPFINOACONCORRENZA.Enabled = False
 
-            If txtPERIODODA.Text = "" Then txtPERIODODA.Text = "01/01/" & 2017
+            If txtPERIODODA.Text = "" Then txtPERIODODA.Text = "01/01/" & ANNOLAVORO
             txtPERIODODA.Enabled = True
 
-            If txtPERIODOA.Text = "" Then txtPERIODOA.Text = "31/12/" & 2017
+            If txtPERIODOA.Text = "" Then txtPERIODOA.Text = "31/12/" & ANNOLAVORO
             txtPERIODOA.Enabled = True
         End If
     End Sub
@@ -399,7 +399,7 @@ Errore:
         End If
         rs.Fields("INVIATO").Value = False
         rs.Fields("NUMERO").Value = NRdic
-        rs.Fields("ANNO").Value = 2017L
+        rs.Fields("ANNO").Value = ANNOLAVORO
         rs.Fields("INTEGRATIVA").Value = False
         rs.Fields("PROTOCOLLO1").Value = ""
         rs.Fields("PROTOCOLLO2").Value = ""
@@ -513,7 +513,7 @@ Errore:
                 Else
                     ' Period dates must fall in 2017, the declaration year shown in
                     ' lblANNODICHIARAZIONE.
-                    If DateAndTime.Year(txtPERIODODA.Text) <> 2017 Then
+                    If DateAndTime.Year(txtPERIODODA.Text) <> ANNOLAVORO Then
                         MsgBox("La data di inzio periodo non è compresa nell'anno della dichiarazione.", MsgBoxStyle.Exclamation, "Controllo")
                         txtPERIODODA.Focus()
                         ControllaDati = False
@@ -529,7 +529,7 @@ Errore:
                     ControllaDati = False
                     Exit Function
                 Else
-                    If DateAndTime.Year(txtPERIODOA.Text) <> 2017 Then
+                    If DateAndTime.Year(txtPERIODOA.Text) <> ANNOLAVORO Then
                         MsgBox("La data di fine periodo non è compresa nell'anno della dichiarazione.", MsgBoxStyle.Exclamation, "Controllo")
                         txtPERIODOA.Focus()
                         ControllaDati = False

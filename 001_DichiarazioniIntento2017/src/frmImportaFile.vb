@@ -282,7 +282,7 @@ Public Class frmImportaFile
         rs.Fields("INVIATO").Value = False
         rs.Fields("NUMERO").Value = BDato(38)
         ' The stored year is always 2017, whatever the year fields in the record say.
-        rs.Fields("ANNO").Value = 2017
+        rs.Fields("ANNO").Value = ANNOLAVORO
         rs.Fields("INTEGRATIVA").Value = csBl(BDato(8))
         ' Protocol fields are kept only for supplementary declarations; otherwise they are
         ' blanked.

@@ -160,7 +160,7 @@ Partial Public Class frmModello
             End If
 
             ' Period dates must fall in 2017, the same year Salva writes to ANNO.
-            If Not Year(CDate(txtPERIODODA.Text)) = 2017L Then
+            If Not Year(CDate(txtPERIODODA.Text)) = ANNOLAVORO Then
                 MsgBox("La data di inzio periodo non è compresa nell'anno della dichiarazione.", MsgBoxStyle.Exclamation, "Controllo")
                 tabModello.TabPages("UiTabPageDichiarazione").Selected = True
                 txtPERIODODA.Focus()
@@ -180,7 +180,7 @@ Partial Public Class frmModello
                 Exit Function
             End If
 
-            If Not Year(CDate(txtPERIODOA.Text)) = 2017L Then
+            If Not Year(CDate(txtPERIODOA.Text)) = ANNOLAVORO Then
                 MsgBox("La data di fine periodo non è compresa nell'anno della dichiarazione.", MsgBoxStyle.Exclamation, "Controllo")
                 tabModello.TabPages("UiTabPageDichiarazione").Selected = True
                 txtPERIODOA.Focus()
@@ -399,7 +399,7 @@ Errore:
         ' transmitted again.
         RsMod.Fields("INVIATO").Value = False
         RsMod.Fields("NUMERO").Value = txtNUMERO.Text
-        RsMod.Fields("ANNO").Value = 2017L
+        RsMod.Fields("ANNO").Value = ANNOLAVORO
 
         RsMod.Fields("INTEGRATIVA").Value = chkINTEGRATIVA.Checked
         ' Protocol numbers are cleared when the declaration is not supplementary, so stale values

@@ -300,11 +300,11 @@ errExit:
             ' A period already entered is kept. Only an empty field gets the full year 01/01/2017
             ' to 31/12/2017.
             If txtPERIODODA.Text = "" Then
-                txtPERIODODA.Text = "01/01/" & 2017L
+                txtPERIODODA.Text = "01/01/" & ANNOLAVORO
             End If
             txtPERIODODA.Enabled = True
             If txtPERIODOA.Text = "" Then
-                txtPERIODOA.Text = "31/12/" & 2017L
+                txtPERIODOA.Text = "31/12/" & ANNOLAVORO
             End If
             txtPERIODOA.Enabled = True
         End If
