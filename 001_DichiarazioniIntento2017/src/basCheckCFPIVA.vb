@@ -275,23 +275,23 @@ errdef:
         End
     End Function
 
-    Public Function DataNascitaDaCodiceFicale(ByVal CF As String) As String
+    Public Function DataNascitaDaCodiceFiscale(ByVal CF As String) As String
         On Error GoTo errdef
 
-        Dim f As String
+        Dim giorno As String
         Dim mese As String
         Dim anno As String
 
         ' Returns "dd/mm/yyyy", or "" when the length is not 16 or any part cannot be decoded.
-        DataNascitaDaCodiceFicale = ""
+        DataNascitaDaCodiceFiscale = ""
         If Len(Trim(CF)) = 16 Then
             CF = UCase(CF)
             anno = Mid(CF, 7, 2)
-            f = Mid(CF, 10, 2)
-            If IsNumeric(f) Then
+            giorno = Mid(CF, 10, 2)
+            If IsNumeric(giorno) Then
                 ' For women the day is stored plus 40, so 45 becomes "05". The day is not checked
                 ' against the month.
-                If CInt(f) > 40 Then f = Format(CInt(f) - 40, "00")
+                If CInt(giorno) > 40 Then giorno = Format(CInt(giorno) - 40, "00")
             End If
             Select Case Mid(CF, 9, 1)
                 Case "A"
@@ -332,10 +332,10 @@ errdef:
             Else
                 anno = "NO"
             End If
-            If IsNumeric(f) Then
+            If IsNumeric(giorno) Then
                 If IsNumeric(mese) Then
                     If IsNumeric(anno) Then
-                        DataNascitaDaCodiceFicale = f & "/" & mese & "/" & anno
+                        DataNascitaDaCodiceFiscale = giorno & "/" & mese & "/" & anno
                     End If
                 End If
             End If
@@ -352,7 +352,7 @@ errdef:
     Public Function SessoDaCodiceFiscale(ByVal CF As String) As String
         On Error GoTo errdef
 
-        Dim f As String
+        Dim giorno As String
 
         ' Returns "M" unless characters 10 and 11 are numeric and greater than 40. Invalid codes
         ' therefore also return "M".
@@ -360,9 +360,9 @@ errdef:
 
         If Len(Trim(CF)) = 16 Then
             CF = UCase(CF)
-            f = Mid(CF, 10, 2)
-            If IsNumeric(f) Then
-                If CInt(f) > 40 Then SessoDaCodiceFiscale = "F"
+            giorno = Mid(CF, 10, 2)
+            If IsNumeric(giorno) Then
+                If CInt(giorno) > 40 Then SessoDaCodiceFiscale = "F"
             End If
 
         End If

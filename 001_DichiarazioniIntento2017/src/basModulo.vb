@@ -295,10 +295,10 @@ GestioneErrori:
         End Try
     End Sub
     ' Attende il numero di millisecondi indicato
-    Public Sub Aspetta(ByVal Secondi As Long)
+    Public Sub Aspetta(ByVal Millisecondi As Long)
 
         ' The value is in milliseconds: 1500 waits 1.5 seconds and blocks the calling thread.
-        System.Threading.Thread.Sleep(Secondi)
+        System.Threading.Thread.Sleep(Millisecondi)
 
     End Sub
     Public Function ControlloVersione(ByVal MajV As Integer, ByVal MinV As Integer, ByVal RevV As Integer, ByVal MajN As Integer, ByVal MinN As Integer, ByVal RevN As Integer, ByVal Minore As Boolean) As Boolean

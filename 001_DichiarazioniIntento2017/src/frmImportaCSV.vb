@@ -661,22 +661,22 @@ Errore:
     ''' </summary>
     Private Sub ImpostaPrimoNumeroLibero()
         Dim B As ADODB.Recordset
-        Dim PrimoNumeroLibero As String
+        Dim stNUMERO As String
         Dim VNumero As Integer
 
         B = New ADODB.Recordset
         B.Open("SELECT NUMERO FROM AB_MODELLO WHERE CodiceAz='" & CodAnaAzienda & "'", Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
-        PrimoNumeroLibero = 0
+        stNUMERO = 0
         VNumero = 0
 
         Do Until B.EOF
             If Not IsDBNull(B.Fields("NUMERO").Value) Then
-                PrimoNumeroLibero = B.Fields("NUMERO").Value
+                stNUMERO = B.Fields("NUMERO").Value
             End If
 
-            If IsNumeric(PrimoNumeroLibero) Then
-                If CInt(PrimoNumeroLibero) > VNumero Then VNumero = CInt(PrimoNumeroLibero)
+            If IsNumeric(stNUMERO) Then
+                If CInt(stNUMERO) > VNumero Then VNumero = CInt(stNUMERO)
             End If
 
             B.MoveNext()

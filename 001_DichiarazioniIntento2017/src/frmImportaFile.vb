@@ -5,7 +5,7 @@ Public Class frmImportaFile
     Dim BDato(59) As String
     Dim TipoInvio As String = "0"
     Dim IDcomAziendaPresente As Long = 0
-    Private Sub txtImporta_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdImporta.Click
+    Private Sub cmdImporta_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdImporta.Click
 
         ' Declarations are appended, never replaced, when the company already exists.
         If MsgBox("Attenzione! Se la comunicazione contiene un'azienda già presente, le dichiarazioni presenti verranno accodate a quelle esistenti. Continuo l'importazione?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, Text) = MsgBoxResult.No Then
@@ -258,11 +258,11 @@ Public Class frmImportaFile
     Private Sub SalvaModello()
         On Error GoTo ERR_SalvaModello
 
-        Dim FirmaLegRapp As Boolean = True
-        If BDato(11) = "" Then FirmaLegRapp = False
-        ' Arguments are positional and must follow SalvaAB_AZIENDE's parameter order. The
-        ' legal-representative flag is True only when the judicial-act field is not empty.
-        SalvaAB_AZIENDE(BDato(2), BDato(14), FirmaLegRapp, BDato(11), BDato(12), BDato(13), BDato(15), BDato(16), csData(BDato(17)), _
+        Dim Persona As Boolean = True
+        If BDato(11) = "" Then Persona = False
+        ' Arguments are positional and must follow SalvaAB_AZIENDE's parameter order. Persona
+        ' (a natural person) is True only when the surname, BDato(11), is not empty.
+        SalvaAB_AZIENDE(BDato(2), BDato(14), Persona, BDato(11), BDato(12), BDato(13), BDato(15), BDato(16), csData(BDato(17)), _
                         BDato(18), BDato(28), BDato(29), BDato(19), BDato(21), BDato(22), BDato(23), BDato(24), csData(BDato(25)), _
                         BDato(26), BDato(27), BDato(20), BDato(57), False, "")
 

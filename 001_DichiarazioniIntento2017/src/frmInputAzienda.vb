@@ -149,10 +149,10 @@ gestioneErrori:
     End Sub
 
     Private Sub cmdGestioneModello_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGestioneModello.Click
-        Dim ria As Janus.Windows.GridEX.GridEXRow
-        ria = rptcLista.SelectedItems(0).GetRow
-        CodAnaAzienda = ria.Cells(2).Value
-        AziendaAbaco = DaXABoolean(ria.Cells(3).Value)
+        Dim riga As Janus.Windows.GridEX.GridEXRow
+        riga = rptcLista.SelectedItems(0).GetRow
+        CodAnaAzienda = riga.Cells(2).Value
+        AziendaAbaco = DaXABoolean(riga.Cells(3).Value)
         frmGestioneModello.Show()
         Me.Close()
         Me.Dispose()

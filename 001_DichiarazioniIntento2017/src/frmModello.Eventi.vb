@@ -76,14 +76,14 @@ Partial Public Class frmModello
 
                             ' Path is built from the folder that holds CartellaDtb, e.g.
                             ' C:\Dati\archivio.mdb gives C:\Dati\Modelli\Pagine.
-                            Dim NomeReport As String = System.IO.Path.GetDirectoryName(CartellaDtb) & "\Modelli\Pagine"
+                            Dim CartellaModelli As String = System.IO.Path.GetDirectoryName(CartellaDtb) & "\Modelli\Pagine"
 
                             Stampa = New DllStampaModello.clsStampaModello
 
                             Stampa.ApriFormAttesa()
                             Cursor.Current = Cursors.WaitCursor
 
-                            If Stampa.IniziaStampa(NomeReport, lblID.Text, ConnessioneVista, CodAnaAzienda) Then
+                            If Stampa.IniziaStampa(CartellaModelli, lblID.Text, ConnessioneVista, CodAnaAzienda) Then
                                 Stampa.StampaDefinitivamente(Trim(txtDESTCF.Text), "", True)
                             Else
                                 MsgBox("Modelli non trovati", MsgBoxStyle.Critical, "Controllo:")
@@ -258,7 +258,7 @@ errExit:
     End Sub
 
     Private Sub cmdHelp_Click(sender As Object, e As EventArgs) Handles cmdHelp.Click
-        frmRicerca.CortruisciRicerca("Destinatari", "")
+        frmRicerca.CostruisciRicerca("Destinatari", "")
         frmRicerca.ShowDialog()
 
         ' An empty result leaves the recipient fields unchanged.

@@ -2,7 +2,7 @@ Public Class frmRicerca
 
     ' Prepara l'elenco da cui scegliere: "Destinatari" elenca ANA_DESTINATARI, ristretto dal filtro
     ' quando non è vuoto. Il doppio clic su una riga mette il DESTCF in RisultatoRicerca.
-    Public Sub CortruisciRicerca(ByVal Tipo As String, ByVal Filtro As String)
+    Public Sub CostruisciRicerca(ByVal Tipo As String, ByVal Filtro As String)
         Dim Elenco As New DataSet
         Dim Rs As New ADODB.Recordset
         Dim Cmd As New ADODB.Command

@@ -360,7 +360,7 @@ errROW_ElencaModelli:
 
             ' The page templates are read from Modelli\Pagine beside the database. The output
             ' files go to the folder the user picks.
-            Dim CartellaCompletaModelliStampati As String = System.IO.Path.GetDirectoryName(CartellaDtb) & "\Modelli\Pagine"
+            Dim CartellaModelli As String = System.IO.Path.GetDirectoryName(CartellaDtb) & "\Modelli\Pagine"
             Dim CartellaModelliStampati As String
 
             ' Every early exit comes before the form is disabled, so cancelling the folder choice
@@ -401,7 +401,7 @@ errROW_ElencaModelli:
                 myRow = rptcListaModelli.GetRow(i)
                 If Not myRow Is Nothing Then
                     If myRow.CheckState = Janus.Windows.GridEX.RowCheckState.Checked Then
-                        If mStampaModello.IniziaStampa(CartellaCompletaModelliStampati, myRow.Cells("ID").Value, ConnessioneVista, CodAnaAzienda) = True Then
+                        If mStampaModello.IniziaStampa(CartellaModelli, myRow.Cells("ID").Value, ConnessioneVista, CodAnaAzienda) = True Then
                             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
                             Dim strDestCF As String = myRow.Cells("CodiceFiscaleDest").Value
                             ' For customs declarations, "Dogana" is passed in place of the
