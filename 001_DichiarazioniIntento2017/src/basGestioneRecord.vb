@@ -11,8 +11,8 @@ Module basGestioneRecord
     ''' </summary>
     Public Const ERR_CONTINUA As Boolean = True
 
-    ' Mostra l'errore con numero, descrizione e routine, e risponde come i chiamanti si aspettano:
-    ' "R" riprende dall'istruzione successiva, "N" non fa niente, "E" chiude il programma.
+    ' Mostra l'errore con numero, descrizione e routine e chiede se continuare: Sì risponde "R", No
+    ' "N", Annulla "E". Con Continua mostra solo l'errore e risponde "N".
     Public Function GestioneERRORE(ByVal Numero As Integer, ByVal Descrizione As String, ByVal Routine As String, ByVal Continua As Boolean) As String
         Dim Testo As String = "Errore n. " & Numero & ": " & Descrizione & Environment.NewLine & "in " & Routine
         Cursor.Current = Cursors.Default

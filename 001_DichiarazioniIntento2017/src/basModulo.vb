@@ -28,7 +28,7 @@ Module basModulo
     Public AziendaAbaco As Boolean
     Public P852 As Boolean
 
-    ' Salva una persona fisica alla tabella AB_AZIENDE. Il codice fiscale è la chiave.
+    ' Salva un'azienda o una persona fisica nella tabella AB_AZIENDE. La chiave è il codice azienda.
     ' Salva in un solo colpo tutti i campi, compresi quelli opzionali che conterrano vuoti.
     Public Sub SalvaAB_AZIENDE(CF As String, PIVA As String, PERSONA As Boolean, _
                                COGNOME As String, NOME As String, DENOMINAZIONE As String, _
@@ -148,7 +148,7 @@ GestioneErrori:
         ' halves to even, and FormatNumber adds the culture's group separator. Examples: 0.3 gives
         ' "1", 2.5 gives "2", -0.4 gives "0", and 1234.6 gives "1.235" under Italian settings.
         If CDec(Importo) > 0 And CDec(Importo) < 1 Then
-            Importo = CStr(1)
+            Importo = "1"
         End If
         ArrotondaImporto = FormatNumber(CLng(Importo), 0)
     End Function

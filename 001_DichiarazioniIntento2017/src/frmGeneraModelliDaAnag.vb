@@ -38,9 +38,8 @@ Public Class frmGeneraModelliDaAnag
 
         MyRS = New ADODB.Recordset
 
-        ' Cursor type 0 and lock type 1 are forward-only and read-only. The adapter copies the
-        ' recordset into the DataSet, ordered by tax code.
-        MyRS.Open("SELECT * FROM ANA_DESTINATARI ORDER BY DESTCF", basModulo.Base, 0, 1)
+        ' The adapter copies the recordset into the DataSet, ordered by tax code.
+        MyRS.Open("SELECT * FROM ANA_DESTINATARI ORDER BY DESTCF", basModulo.Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         MyDAAna.Fill(MyDSAna, MyRS, MyTable)
 
         Me.rptcListaAna.SetDataBinding(MyDSAna, "ANA_DESTINATARI")
@@ -285,7 +284,7 @@ Public Class frmGeneraModelliDaAnag
         oRs.Fields("FIRMASTINT").Value = txtFIRMASTINT.Text
         ' Converting the short date back with CDate drops the time, so the creation date is stored
         ' at midnight.
-        oRs.Fields("DATACREAZIONEMOD").Value = CDate(FormatDateTime(Now, 2))
+        oRs.Fields("DATACREAZIONEMOD").Value = CDate(FormatDateTime(Now, DateFormat.ShortDate))
         oRs.Fields("TIPO_IMPEGNO").Value = TIPO_IMPEGNO
         oRs.Fields("POST0103").Value = chkPOST0103.Checked
 
@@ -592,20 +591,20 @@ Errore:
         oCmd.CommandText = "SELECT NUMERO FROM AB_MODELLO WHERE CodiceAz=?"
         oCmd.Parameters.Append(oCmd.CreateParameter("CodiceAz", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, CodAnaAzienda & ""))
         oRs.Open(oCmd, , ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
-        Dim U_RIF_ANNO As String = 0
-        Dim P_RIF_ANNO As Integer = 0
+        Dim NumeroLetto As String = 0
+        Dim NumeroMassimo As Integer = 0
         While Not oRs.EOF
             ' A null keeps the previous value, which was already counted, so it does not change
             ' the maximum.
-            If Not IsDBNull(oRs.Fields("NUMERO").Value) Then U_RIF_ANNO = oRs.Fields("NUMERO").Value
+            If Not IsDBNull(oRs.Fields("NUMERO").Value) Then NumeroLetto = oRs.Fields("NUMERO").Value
             ' Non-numeric numbers are skipped instead of breaking the scan.
-            If IsNumeric(U_RIF_ANNO) Then
-                If CInt(U_RIF_ANNO) > P_RIF_ANNO Then P_RIF_ANNO = CInt(U_RIF_ANNO)
+            If IsNumeric(NumeroLetto) Then
+                If CInt(NumeroLetto) > NumeroMassimo Then NumeroMassimo = CInt(NumeroLetto)
             End If
             oRs.MoveNext()
         End While
         oRs.Close()
-        txtNUMERO.Text = P_RIF_ANNO + 1
+        txtNUMERO.Text = NumeroMassimo + 1
     End Sub
 
 End Class

@@ -385,8 +385,8 @@ Errore:
         If optTIPO_IMPEGNO_2.Checked Then vTipoImpegno = "2"
 
         Dim rs As New ADODB.Recordset
-        ' 2 and 3 are adOpenDynamic and adLockOptimistic, which allow AddNew and Update.
-        rs.Open("SELECT * FROM AB_MODELLO", Base, 2, 3)
+        ' A dynamic cursor with optimistic locking allows AddNew and Update.
+        rs.Open("SELECT * FROM AB_MODELLO", Base, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         rs.AddNew()
 
         rs.Fields("CodiceAZ").Value = CodAnaAzienda
@@ -661,22 +661,22 @@ Errore:
     ''' </summary>
     Private Sub ImpostaPrimoNumeroLibero()
         Dim B As ADODB.Recordset
-        Dim stNUMERO As String
-        Dim VNumero As Integer
+        Dim NumeroLetto As String
+        Dim NumeroMassimo As Integer
 
         B = New ADODB.Recordset
         B.Open("SELECT NUMERO FROM AB_MODELLO WHERE CodiceAz='" & CodAnaAzienda & "'", Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
-        stNUMERO = 0
-        VNumero = 0
+        NumeroLetto = 0
+        NumeroMassimo = 0
 
         Do Until B.EOF
             If Not IsDBNull(B.Fields("NUMERO").Value) Then
-                stNUMERO = B.Fields("NUMERO").Value
+                NumeroLetto = B.Fields("NUMERO").Value
             End If
 
-            If IsNumeric(stNUMERO) Then
-                If CInt(stNUMERO) > VNumero Then VNumero = CInt(stNUMERO)
+            If IsNumeric(NumeroLetto) Then
+                If CInt(NumeroLetto) > NumeroMassimo Then NumeroMassimo = CInt(NumeroLetto)
             End If
 
             B.MoveNext()
@@ -684,7 +684,7 @@ Errore:
 
         B.Close()
 
-        txtNUMERO.Text = VNumero + 1
+        txtNUMERO.Text = NumeroMassimo + 1
 
     End Sub
 End Class

@@ -74,25 +74,25 @@ Public Class frmImportaFile
                                 BDato(8) = Trim(Mid(riga, 90, 1)) 'Dichiarazione d'intento integrativa
                                 BDato(9) = Trim(Mid(riga, 91, 17)) 'Protocollo dichiarazione integrativa
                                 BDato(10) = Trim(Mid(riga, 108, 6)) 'Progressivo dichiarazione integrativa
-                                BDato(11) = Trim(Mid(riga, 114, 24)) 'Estremi dell'atto giudiziario
-                                BDato(12) = Trim(Mid(riga, 138, 20)) 'Denominazione
-                                BDato(13) = Trim(Mid(riga, 158, 60)) 'Sede legale
+                                BDato(11) = Trim(Mid(riga, 114, 24)) 'Cognome
+                                BDato(12) = Trim(Mid(riga, 138, 20)) 'Nome
+                                BDato(13) = Trim(Mid(riga, 158, 60)) 'Denominazione
                                 BDato(14) = Trim(Mid(riga, 218, 11)) 'Partita iva
-                                BDato(15) = Trim(Mid(riga, 229, 40)) 'Persona di riferimento
-                                BDato(16) = Trim(Mid(riga, 269, 2)) 'Prefisso
-                                BDato(17) = Trim(Mid(riga, 271, 8)) 'Numero
-                                BDato(18) = Trim(Mid(riga, 279, 1)) 'Presenza cessata attività
-                                BDato(19) = Trim(Mid(riga, 280, 16)) 'Protocollo
-                                BDato(20) = Trim(Mid(riga, 296, 11)) 'Progressivo
-                                BDato(21) = Trim(Mid(riga, 307, 2)) 'Codice di controllo
-                                BDato(22) = Trim(Mid(riga, 309, 24)) 'Titoli
+                                BDato(15) = Trim(Mid(riga, 229, 40)) 'Comune di nascita
+                                BDato(16) = Trim(Mid(riga, 269, 2)) 'Provincia di nascita
+                                BDato(17) = Trim(Mid(riga, 271, 8)) 'Data di nascita
+                                BDato(18) = Trim(Mid(riga, 279, 1)) 'Sesso
+                                BDato(19) = Trim(Mid(riga, 280, 16)) 'Codice fiscale del rappresentante
+                                BDato(20) = Trim(Mid(riga, 296, 11)) 'Codice fiscale della società rappresentante
+                                BDato(21) = Trim(Mid(riga, 307, 2)) 'Codice della carica
+                                BDato(22) = Trim(Mid(riga, 309, 24)) 'Cognome del rappresentante
                                 BDato(23) = Trim(Mid(riga, 333, 20)) 'Nome
                                 BDato(24) = Trim(Mid(riga, 353, 1)) 'Sesso
                                 BDato(25) = Trim(Mid(riga, 354, 8)) 'Data nascita
                                 BDato(26) = Trim(Mid(riga, 362, 40)) 'Località nascita
                                 BDato(27) = Trim(Mid(riga, 402, 2)) 'Sigla provincia
-                                BDato(28) = Trim(Mid(riga, 404, 12)) 'Codice fiscale
-                                BDato(29) = Trim(Mid(riga, 416, 100)) 'Domicilio fiscale
+                                BDato(28) = Trim(Mid(riga, 404, 12)) 'Telefono
+                                BDato(29) = Trim(Mid(riga, 416, 100)) 'Email
                                 BDato(30) = Trim(Mid(riga, 516, 1)) 'Acquisti
                                 BDato(31) = Trim(Mid(riga, 517, 1)) 'Importazioni
                                 BDato(32) = Trim(Mid(riga, 518, 4)) 'Anno
@@ -118,12 +118,12 @@ Public Class frmImportaFile
                                 BDato(52) = Trim(Mid(riga, 828, 1)) 'Nell'anno sono state fatte dichiarazioni di Cessioni a San Marino 
                                 BDato(53) = Trim(Mid(riga, 829, 1)) 'Nell'anno sono state fatte dichiarazioni di Prestazioni e/o cessioni assimilate alle esportazioni 
                                 BDato(54) = Trim(Mid(riga, 830, 1)) 'Nell'anno sono state fatte dichiarazioni di Lavorazioni/Prestazioni in triangolazione solo in qualità di "cedenti/prestatori intermedi" su operazioni extraUE 
-                                BDato(57) = Trim(Mid(riga, 891, 16)) 'Codice Attivita
+                                BDato(57) = Trim(Mid(riga, 891, 16)) 'Codice fiscale dell'intermediario
                                 BDato(58) = Trim(Mid(riga, 907, 8)) 'Data Impegno
                                 BDato(59) = Trim(Mid(riga, 915, 1))
 
-                                ' An all-zero progressive such as "00000000000" is stored as
-                                ' empty. Non-numeric text is kept as it is.
+                                ' An all-zero company tax code such as "00000000000" is stored
+                                ' as empty. Non-numeric text is kept as it is.
                                 If IsNumeric(BDato(20)) Then
                                     If CLng(BDato(20)) = 0 Then BDato(20) = ""
                                 End If

@@ -143,8 +143,8 @@ Gest_Errore:
     End Function
     ''' <summary>
     ''' Grid columns: 0 is the tick, 1 ID, 2 CF, 3 company name, 4 NUMERO, 5 recipient tax code, 6
-    ''' recipient name, 7 creation date. cmdTelematico_Click and Controlladati read columns 0 and 1
-    ''' by index.
+    ''' recipient name, 7 creation date. ScriviFileTelematico reads columns 0 and 1 by index,
+    ''' ContaRecord and Controlladati column 0.
     ''' </summary>
     Private Sub RichiamaModelli()
         On Error GoTo Gest_Errore
@@ -316,8 +316,8 @@ Gest_Errore:
         'Modificato 2.2.9.1
         wNomeFile = My.Computer.FileSystem.OpenTextFileWriter(NomeFileTelematico, False, System.Text.Encoding.ASCII)
         ' The sender code is taken once and reused for every A header in the run.
-        Dim RecordAZ As String = cmbCF.SelectedValue
-        wNomeFile.WriteLine(RecordAdiTesta(RecordAZ))
+        Dim CFInvio As String = cmbCF.SelectedValue
+        wNomeFile.WriteLine(RecordAdiTesta(CFInvio))
         NRecordScritto = NRecordScritto + 1
         Dim NRecordMB As Integer = 0
         For I = 0 To rptcListaModelli.RowCount - 1
@@ -488,7 +488,7 @@ Gest_Errore:
                             ' same header.
                             NRecordScritto = 0
                             NRecordMB = 0
-                            wNomeFile.WriteLine(RecordAdiTesta(RecordAZ))
+                            wNomeFile.WriteLine(RecordAdiTesta(CFInvio))
                             NRecordScritto = NRecordScritto + 1
                         End If
                     End If
@@ -846,7 +846,8 @@ Gest_Errore:
         End Select
     End Function
     ''' <summary>
-    ''' TotInvii and ProgrInvio are only ever set here, for the file names and the split check.
+    ''' Sets TotInvii and ProgrInvio, for the file names and the split check, before each file is
+    ''' written; the write loop then advances ProgrInvio.
     ''' </summary>
     Private Sub ContaRecord()
         On Error GoTo Gest_Errore

@@ -227,7 +227,8 @@ Partial Public Class frmModello
             lblAnomalia.Visible = Anomalia
         End If
 
-        ' Both branches reach this Close. The error path leaves through the handler instead.
+        ' Both branches reach this Close, and so does an error, since the handler resumes at the
+        ' next statement.
         rsModelloLettura.Close()
         Exit Sub
 

@@ -7,7 +7,7 @@ Public NotInheritable Class frmStart
     Private ValoreOP As Double
 
     Private Sub frmStart_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Impostazione informazioni versione.
+        ' Impostazione della cultura italiana.
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
         ' Separators are fixed to Italian ones whatever the user's regional settings are.
         With Threading.Thread.CurrentThread.CurrentCulture
