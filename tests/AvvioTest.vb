@@ -1,7 +1,7 @@
 Imports DichiarazioniIntento2017
 Imports Mono.Data.Sqlite
 
-' Job 1: the start through frmStart, as My.Application shows it.
+' The start through frmStart, as My.Application shows it.
 Public Class AvvioTest
 
     ' A database of an older version (without POST0103 and Anomalia) and a demo licence: after the

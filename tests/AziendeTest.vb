@@ -1,6 +1,6 @@
 Imports DichiarazioniIntento2017
 
-' Jobs 2 and 3: the company list (frmInputAzienda) and the company data (frmGestioneModello).
+' The company list (frmInputAzienda) and the company data (frmGestioneModello).
 Public Class AziendeTest
 
     ' The list as frmStart and the other forms show it: My.Forms' default instance.

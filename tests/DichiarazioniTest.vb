@@ -3,7 +3,7 @@ Imports DichiarazioniIntento2017
 Imports DichiarazioniIntento2017.My
 Imports Janus.Windows.GridEX
 
-' Jobs 4, 5 and 10: the declaration list and editor from the company form's button, the about box.
+' The declaration list and editor from the company form's button, the about box.
 Public Class DichiarazioniTest
 
     ' A company stored and its data form shown as the company list does.
@@ -53,7 +53,7 @@ Public Class DichiarazioniTest
         M.tabModello.SelectedTab = M.tabModello.TabPages("UiTabPageDichiarazione")
     End Sub
 
-    ' Job 5: new with number 1, recipient from frmRicerca; two saves keep one row; print refused in the
+    ' New with number 1, recipient from frmRicerca; two saves keep one row; print refused in the
     ' demo; "Invia file" asks to save and opens the telematic form.
     <Fact>
     Public Sub NuovaDichiarazioneSalvataUnaVolta()
@@ -167,7 +167,7 @@ Public Class DichiarazioniTest
         Return Passo = 3
     End Function
 
-    ' Job 4: marks, text filter, delete the ticked ones, print refused in the demo; a stored one opened
+    ' Marks, text filter, delete the ticked ones, print refused in the demo; a stored one opened
     ' by double-click and deleted in the editor, which goes back to the company.
     <Fact>
     Public Sub ElencoFiltroEliminaEStampaDemo()
@@ -192,7 +192,7 @@ Public Class DichiarazioniTest
         End Using
     End Sub
 
-    ' Job 10: version and level; F10 shows the slider; OK stores the level only with the right key.
+    ' Version and level; F10 shows the slider; OK stores the level only with the right key.
     <Fact>
     Public Sub LivelloSoloConLaChiave()
         Dim Prima = GetSetting("ElvaRo", "DI2017", "Priorità", "")

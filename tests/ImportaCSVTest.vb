@@ -1,6 +1,6 @@
 Imports DichiarazioniIntento2017
 
-' Jobs 8 and 9: declarations made in bulk from the company list, through frmImportaCSV (from a CSV
+' Declarations made in bulk from the company list, through frmImportaCSV (from a CSV
 ' file) and frmGeneraModelliDaAnag (from the stored recipients).
 Public Class ImportaCSVTest
 

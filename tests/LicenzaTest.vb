@@ -1,4 +1,4 @@
-' Job 11: the activation wizard (005) as 001 starts it through clsRegistrazioneDI, and the licence
+' The activation wizard (005) as 001 starts it through clsRegistrazioneDI, and the licence
 ' class (004) reading what the wizard stored.
 Imports System.Threading
 Imports RegistrazioneDI2017

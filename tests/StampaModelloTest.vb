@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 Imports DllStampaModello
 
-' Job 12: a declaration printed through clsStampaModello as 001 calls it, under the Italian culture
+' A declaration printed through clsStampaModello as 001 calls it, under the Italian culture
 ' that frmStart sets, with the templates in Modelli\Pagine beside the database and TEMP set.
 Public Class StampaModelloTest
     Private ReadOnly Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture

@@ -1,6 +1,6 @@
 Imports DichiarazioniIntento2017
 
-' Jobs 6 and 7: the telematic file written by frmInvioTelematico, its list printed through
+' The telematic file written by frmInvioTelematico, its list printed through
 ' frmPrintPreview, and a file read back by frmImportaFile, each opened from the company list.
 Public Class TelematicoTest
     Implements IDisposable
