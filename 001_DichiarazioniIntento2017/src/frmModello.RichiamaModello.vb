@@ -204,25 +204,25 @@ Partial Public Class frmModello
             rsModelli.Open("SELECT NUMERO FROM AB_MODELLO WHERE CodiceAz='" & Replace(CodAnaAzienda, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             ' The value starts as the string "0". A row with a null NUMERO reuses the previous
             ' row's value, which cannot raise the maximum.
-            Dim stNUMERO As String = 0
-            Dim Nuovo As Integer = 0
+            Dim NumeroLetto As String = 0
+            Dim NumeroMassimo As Integer = 0
             Do While Not rsModelli.EOF
                 If Not IsDBNull(rsModelli("NUMERO").Value) Then
-                    stNUMERO = rsModelli("NUMERO").Value
+                    NumeroLetto = rsModelli("NUMERO").Value
                 End If
                 ' Non-numeric numbers are skipped. For example, stored numbers "3", "7" and "A12"
-                ' give Nuovo = 7, so 8 is proposed. With no rows for the company, 1 is proposed. A
-                ' numeric value too large for Integer makes CInt fail and jumps to the error
-                ' handler.
-                If IsNumeric(stNUMERO) Then
-                    If CInt(stNUMERO) > Nuovo Then Nuovo = CInt(stNUMERO)
+                ' give NumeroMassimo = 7, so 8 is proposed. With no rows for the company, 1 is
+                ' proposed. A numeric value too large for Integer makes CInt fail and jumps to the
+                ' error handler.
+                If IsNumeric(NumeroLetto) Then
+                    If CInt(NumeroLetto) > NumeroMassimo Then NumeroMassimo = CInt(NumeroLetto)
                 End If
                 rsModelli.MoveNext()
             Loop
             rsModelli.Close()
 
             ' The Integer sum is converted implicitly to text for the box.
-            txtNUMERO.Text = Nuovo + 1
+            txtNUMERO.Text = NumeroMassimo + 1
             Anomalia = False
             lblAnomalia.Visible = Anomalia
         End If

@@ -313,7 +313,7 @@ errROW_ElencaModelli:
         Me.Dispose()
     End Sub
 
-    Private Sub rptcLista_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles rptcListaModelli.RowDoubleClick
+    Private Sub rptcListaModelli_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles rptcListaModelli.RowDoubleClick
         With rptcListaModelli
             ' Without rows there is no ID to return.
             If .RowCount = 0 Then Exit Sub
